@@ -1,0 +1,23 @@
+Imports System.Runtime.InteropServices
+
+#Region " ExtSurfaceFinish class "
+''' <summary>
+''' Both constructors mark the item as a surface finish symbol. The parameterless one has no parent
+''' and an empty name and ID.
+''' </summary>
+<ComVisible(False)> _
+Public Class ExtSurfaceFinish
+    Inherits ExtDrariViaCharacteristic
+
+    Public Sub New()
+        MyBase.New(Nothing, "", "")
+        MyBase.AttributeType = ExtAttributeType_e.SurfaceFinishSymbol
+    End Sub
+
+    Public Sub New(ByVal parent As ExtCADAnnotation, ByVal name As String, ByVal guid As String)
+        MyBase.New(parent, name, guid)
+        Me.Name = name
+        MyBase.AttributeType = ExtAttributeType_e.SurfaceFinishSymbol
+    End Sub
+End Class
+#End Region
