@@ -26,6 +26,28 @@ Public Class ExtNoteProcessor
     End Sub
 
     ''' <summary>
+    ''' Cuts the note's text at each line break, or, when splitCriteria is given, at each match of
+    ''' it as a regular expression. Each non-blank piece becomes a copy of the note, numbered from
+    ''' the first number of its AttributeNumber as AddChildToNote does.
+    ''' </summary>
+    Public Shared Function SplitNote(ByRef note As ExtNote, ByVal splitCriteria As String) As ArrayList
+        Dim subNotes As New ArrayList
+        Dim pieces() As String
+        If String.IsNullOrEmpty(splitCriteria) Then
+            pieces = note.ValueString.Split(New String() {ControlChars.CrLf, ControlChars.Lf, ControlChars.Cr}, StringSplitOptions.None)
+        Else
+            pieces = System.Text.RegularExpressions.Regex.Split(note.ValueString, splitCriteria)
+        End If
+
+        Dim baseNumber As Integer = ExtCommonModule.ParseNumberFromString2(note.AttributeNumber)(0)
+        Dim index As Integer = 0
+        For Each piece As String In pieces
+            AddChildToNote(subNotes, note, piece, baseNumber, index)
+        Next
+        Return subNotes
+    End Function
+
+    ''' <summary>
     ''' Returns Nothing for an empty or Nothing list. Otherwise it returns a copy of the first note,
     ''' with each later note's text on its own line after a line break.
     ''' </summary>

@@ -701,6 +701,20 @@ Partial Public Class ExtDrariViaCharacteristic
     End Sub
 
     ''' <summary>
+    ''' An XML read leaves the characteristic in its annotation's plain child list. Once parents
+    ''' are linked again, this files it into the annotation's groups by its SubGroup. A parent that
+    ''' is not an annotation, or whose groups already hold it, is left as it is.
+    ''' </summary>
+    Public Sub resuscitate() Implements iExtAttribute.resuscitate
+        Dim parentAnno As ExtCADAnnotation = TryCast(Parent, ExtCADAnnotation)
+        If parentAnno Is Nothing Then Return
+        For Each group As ArrayList In parentAnno.GetGroupedChildren()
+            If group.Contains(Me) Then Return
+        Next
+        parentAnno.AddChild(Me)
+    End Sub
+
+    ''' <summary>
     ''' Only ValueString is compared, ordinal and case-sensitive. Changes in tolerance, location
     ''' or other fields do not count as an update. newObj must not be Nothing.
     ''' </summary>
