@@ -157,7 +157,7 @@ Namespace DevExpress.XtraTreeList
     ''' every node's children and cell texts are asked of its record.
     ''' </summary>
     Public Class TreeList
-        Inherits ScrollableControl
+        Inherits Control
 
         Public Interface IVirtualTreeListData
             Sub VirtualTreeGetChildNodes(ByVal info As VirtualTreeGetChildNodesInfo)
@@ -182,6 +182,7 @@ Namespace DevExpress.XtraTreeList
         Private mEditor As TextBox
         Private mEditNode As TreeListNode
         Private mEditColumn As TreeListColumn
+        Private WithEvents mScrollBar As New VScrollBar With {.Dock = DockStyle.Right, .Visible = False}
 
         Public ReadOnly Property Nodes As TreeListNodes
         Public ReadOnly Property Columns As New TreeListColumnCollection
@@ -199,7 +200,7 @@ Namespace DevExpress.XtraTreeList
             Nodes = New TreeListNodes()
             SetStyle(ControlStyles.ResizeRedraw Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.Selectable, True)
             BackColor = SystemColors.Window
-            AutoScroll = True
+            Controls.Add(mScrollBar)
         End Sub
 
         Protected Overridable Function CreateViewInfo() As TreeListViewInfo
@@ -399,16 +400,53 @@ Namespace DevExpress.XtraTreeList
         Public Sub EndInit()
         End Sub
 
+        ''' <summary>
+        ''' The rows scroll by the vertical scroll bar's Value, in pixels.
+        ''' </summary>
         Private Sub UpdateScrollSize()
-            AutoScrollMinSize = New Size(0, VisibleNodes().Count * RowHeight)
+            Dim total As Integer = VisibleNodes().Count * RowHeight
+            mScrollBar.Visible = total > ClientSize.Height
+            mScrollBar.Maximum = Math.Max(total - 1, 0)
+            mScrollBar.LargeChange = Math.Max(ClientSize.Height, 1)
+            mScrollBar.SmallChange = RowHeight
+            mScrollBar.Value = Math.Max(0, Math.Min(mScrollBar.Value, total - ClientSize.Height))
+        End Sub
+
+        Friend ReadOnly Property ScrollTop As Integer
+            Get
+                Return If(mScrollBar.Visible, mScrollBar.Value, 0)
+            End Get
+        End Property
+
+        Friend ReadOnly Property RowWidth As Integer
+            Get
+                Return ClientSize.Width - If(mScrollBar.Visible, mScrollBar.Width, 0)
+            End Get
+        End Property
+
+        Private Sub ScrollBarScrolled(ByVal sender As Object, ByVal e As ScrollEventArgs) Handles mScrollBar.Scroll
+            CloseCellEditor()
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnMouseWheel(ByVal e As MouseEventArgs)
+            MyBase.OnMouseWheel(e)
+            If Not mScrollBar.Visible Then Return
+            mScrollBar.Value = Math.Max(0, Math.Min(mScrollBar.Value - e.Delta \ 120 * 3 * RowHeight, mScrollBar.Maximum - mScrollBar.LargeChange + 1))
+            Invalidate()
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal e As EventArgs)
+            MyBase.OnResize(e)
+            UpdateScrollSize()
         End Sub
 
         Public Function CalcHitInfo(ByVal pt As Point) As TreeListHitInfo
             Dim hit As New TreeListHitInfo
             Dim rows As List(Of TreeListNode) = VisibleNodes()
-            Dim index As Integer = (pt.Y - AutoScrollPosition.Y) \ RowHeight
+            Dim index As Integer = (pt.Y + ScrollTop) \ RowHeight
             If pt.Y >= 0 AndAlso index >= 0 AndAlso index < rows.Count Then
-                Dim row As RowInfo = ViewInfo.CalcRowInfo(rows(index), index * RowHeight + AutoScrollPosition.Y)
+                Dim row As RowInfo = ViewInfo.CalcRowInfo(rows(index), index * RowHeight - ScrollTop)
                 hit.Node = row.Node
                 hit.OnButton = row.ButtonBounds.Contains(pt)
                 For Each cell As CellInfo In row.Cells
@@ -428,7 +466,7 @@ Namespace DevExpress.XtraTreeList
             Dim rows As List(Of TreeListNode) = VisibleNodes()
             ViewInfo.GInfo.Graphics = e.Graphics
             For index As Integer = 0 To rows.Count - 1
-                Dim top As Integer = index * RowHeight + AutoScrollPosition.Y
+                Dim top As Integer = index * RowHeight - ScrollTop
                 If top + RowHeight < e.ClipRectangle.Top OrElse top > e.ClipRectangle.Bottom Then Continue For
                 DrawRow(e.Graphics, ViewInfo.CalcRowInfo(rows(index), top))
             Next
@@ -573,7 +611,7 @@ Namespace DevExpress.XtraTreeList
             Dim rows As List(Of TreeListNode) = VisibleNodes()
             Dim index As Integer = rows.IndexOf(node)
             If column Is Nothing OrElse index < 0 Then Return
-            For Each cell As CellInfo In ViewInfo.CalcRowInfo(node, index * RowHeight + AutoScrollPosition.Y).Cells
+            For Each cell As CellInfo In ViewInfo.CalcRowInfo(node, index * RowHeight - ScrollTop).Cells
                 If cell.Column Is column Then
                     mEditNode = node
                     mEditColumn = column
@@ -798,7 +836,7 @@ Namespace DevExpress.XtraTreeList.ViewInfo
 
         Friend Function CalcRowInfo(ByVal node As TreeListNode, ByVal top As Integer) As RowInfo
             RC.SelectImageSize = If(TreeList.SelectImageList Is Nothing, Size.Empty, TreeList.SelectImageList.ImageSize)
-            Dim row As New RowInfo(node, New Rectangle(0, top, TreeList.ClientSize.Width, TreeList.RowHeight))
+            Dim row As New RowInfo(node, New Rectangle(0, top, TreeList.RowWidth, TreeList.RowHeight))
             row.ButtonBounds = New Rectangle(node.Level * TreeList.TreeLevelWidth, top, TreeList.TreeLevelWidth, TreeList.RowHeight)
             CalcSelectImage(row)
             CalcStateImage(row)

@@ -291,7 +291,7 @@ Namespace DevExpress.XtraVerticalGrid
                 For Each item As Object In CType(row.Properties.RowEdit, RepositoryItemComboBox).Items
                     combo.Items.Add(item)
                 Next
-                combo.SelectedIndex = combo.Items.IndexOf(value)
+                combo.SelectedIndex = If(value Is Nothing, -1, combo.Items.IndexOf(value))
                 If combo.SelectedIndex < 0 AndAlso combo.DropDownStyle = ComboBoxStyle.DropDown Then combo.Text = If(value Is Nothing, "", value.ToString())
                 combo.Enabled = canEdit
             Else

@@ -76,3 +76,54 @@ Public Class DialogCloser
         mTimer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' A RalriLor on a shown form, set up by the example host with the sample drawing; the host's
+''' event lines are kept in Events.
+''' </summary>
+Public Class HostedControl
+    Implements IDisposable
+
+    Public ReadOnly Form As New Form With {.ClientSize = New Size(420, 760)}
+    Public ReadOnly Control As New RalriLor With {.Dock = DockStyle.Fill}
+    Public ReadOnly Drawing As ExtCADDrawing = TestDrawing.Load()
+    Private ReadOnly mLog As New IO.StringWriter
+    Private ReadOnly mConsole As IO.TextWriter = Console.Out
+
+    Public Sub New()
+        Console.SetOut(mLog)
+        DrariViaExample.Program.PrintEvents(Control)
+        DrariViaExample.Program.ShowDrawing(Control, Drawing)
+        Form.Controls.Add(Control)
+        Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The event lines printed since the last call.
+    ''' </summary>
+    Public Function Events() As String()
+        Dim lines As String() = mLog.ToString().Split(New String() {mLog.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+        mLog.GetStringBuilder().Clear()
+        Return lines
+    End Function
+
+    Public ReadOnly Property Tree As ExtTreeList
+        Get
+            Return Control.TreeList
+        End Get
+    End Property
+
+    Public Function NodeOf(ByVal record As Object) As DevExpress.XtraTreeList.Nodes.TreeListNode
+        For id As Integer = 0 To 100
+            Dim node As DevExpress.XtraTreeList.Nodes.TreeListNode = Tree.FindNodeByID(id)
+            If node IsNot Nothing AndAlso Tree.GetDataRecordByNode(node) Is record Then Return node
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Console.SetOut(mConsole)
+        Form.Dispose()
+    End Sub
+End Class
