@@ -127,3 +127,44 @@ Public Class HostedControl
         Form.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' Drives controls the way Windows Forms does on input: through their protected On... methods.
+''' </summary>
+Public Module Input
+
+    Public Sub Raise(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, New Type() {args.GetType()}, Nothing).Invoke(control, New Object() {args})
+    End Sub
+
+    ''' <summary>
+    ''' A point inside the node's row, x pixels from the tree's left edge.
+    ''' </summary>
+    Public Function RowPoint(ByVal tree As DevExpress.XtraTreeList.TreeList, ByVal node As DevExpress.XtraTreeList.Nodes.TreeListNode, Optional ByVal x As Integer = 150) As Point
+        For y As Integer = 1 To tree.ClientSize.Height Step 2
+            If tree.CalcHitInfo(New Point(x, y)).Node Is node Then Return New Point(x, y + 2)
+        Next
+        Throw New InvalidOperationException("row not shown")
+    End Function
+
+    Public Sub Click(ByVal tree As DevExpress.XtraTreeList.TreeList, ByVal node As DevExpress.XtraTreeList.Nodes.TreeListNode, ByVal button As MouseButtons, Optional ByVal x As Integer = 150)
+        Dim pt As Point = RowPoint(tree, node, x)
+        Dim args As New MouseEventArgs(button, 1, pt.X, pt.Y, 0)
+        Raise(tree, "OnMouseDown", args)
+        Raise(tree, "OnMouseUp", args)
+        Raise(tree, "OnMouseClick", args)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Paints the whole tree, every row shown, into a bitmap as tall as the rows need.
+    ''' </summary>
+    Public Function Paint(ByVal tree As DevExpress.XtraTreeList.TreeList) As Bitmap
+        Dim image As New Bitmap(tree.ClientSize.Width, 1000)
+        Using g As Graphics = Graphics.FromImage(image)
+            Raise(tree, "OnPaint", New PaintEventArgs(g, New Rectangle(0, 0, image.Width, image.Height)))
+        End Using
+        Return image
+    End Function
+
+End Module
