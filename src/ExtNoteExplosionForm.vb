@@ -167,7 +167,7 @@ Friend Class ExtNoteExplosionForm
         Label2.Text = AppStrings.txtExplodedNotes
         Label3.Text = AppStrings.txtCurrentNote
 
-        btnAddNote.Text = AppStrings.txtCurrentNote
+        btnAddNote.Text = AppStrings.txtAdd
         btnDeleteNote.Text = AppStrings.txtDelete
         btnInsert.Text = AppStrings.txtInsert
         btnPrevious.Text = AppStrings.txtPrevious
@@ -184,13 +184,13 @@ Friend Class ExtNoteExplosionForm
         Me.toolStripMenuItemPaste.Text = AppStrings.txtPaste
         Me.toolStripMenuPasteP22.Text = AppStrings.txtPasteWithoutConverting
         Me.toolStripMenuItemInsertSymbolsHeader.Text = AppStrings.txtInsertCADSymbol
-        Me.toolStripMenuItemFormSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemGeneralSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemHoleSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemLocationSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemOrientationSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemProfileSymbols.Text = AppStrings.txtPaste
-        Me.toolStripMenuItemRunoutSymbols.Text = AppStrings.txtPaste
+        Me.toolStripMenuItemFormSymbols.Text = AppStrings.txtForm
+        Me.toolStripMenuItemGeneralSymbols.Text = AppStrings.txtGeneral
+        Me.toolStripMenuItemHoleSymbols.Text = AppStrings.txtHole
+        Me.toolStripMenuItemLocationSymbols.Text = AppStrings.txtLocation
+        Me.toolStripMenuItemOrientationSymbols.Text = AppStrings.txtOrientation
+        Me.toolStripMenuItemProfileSymbols.Text = AppStrings.txtProfile
+        Me.toolStripMenuItemRunoutSymbols.Text = AppStrings.txtRunout
 
     End Sub
 

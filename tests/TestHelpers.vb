@@ -168,3 +168,31 @@ Public Module Input
     End Function
 
 End Module
+
+''' <summary>
+''' Runs an action on the first form of type T that opens on this thread, such as a modal dialog
+''' while ShowDialog waits; Check rethrows what the action threw.
+''' </summary>
+Public Class DialogDriver(Of T As Form)
+    Private ReadOnly mTimer As New Timer With {.Interval = 50}
+    Private mFailure As Exception
+
+    Public Sub New(ByVal action As Action(Of T))
+        AddHandler mTimer.Tick, Sub()
+                                    Dim dialog As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                    If dialog Is Nothing Then Return
+                                    mTimer.Dispose()
+                                    Try
+                                        action(dialog)
+                                    Catch ex As Exception
+                                        mFailure = ex
+                                        dialog.Close()
+                                    End Try
+                                End Sub
+        mTimer.Start()
+    End Sub
+
+    Public Sub Check()
+        If mFailure IsNot Nothing Then Throw New Exception("in the dialog: " & mFailure.Message, mFailure)
+    End Sub
+End Class
