@@ -75,21 +75,6 @@ Namespace DevExpress.Utils
                     Return StringAlignment.Near
             End Select
         End Function
-
-        ''' <summary>
-        ''' A copy of this appearance, with what is unset here taken from the defaults given.
-        ''' </summary>
-        Public Function Combine(ByVal defaultFont As Font, ByVal defaultForeColor As Color, ByVal defaultBackColor As Color) As AppearanceObject
-            Dim result As New AppearanceObject
-            result.Font = If(Font, defaultFont)
-            result.ForeColor = If(ForeColor.IsEmpty, defaultForeColor, ForeColor)
-            result.BackColor = If(BackColor.IsEmpty, defaultBackColor, BackColor)
-            result.BorderColor = BorderColor
-            result.TextOptions.HAlignment = TextOptions.HAlignment
-            result.TextOptions.VAlignment = TextOptions.VAlignment
-            result.TextOptions.WordWrap = TextOptions.WordWrap
-            Return result
-        End Function
     End Class
 
 End Namespace
@@ -108,9 +93,6 @@ Namespace DevExpress.LookAndFeel
         Inherits System.ComponentModel.Component
 
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal container As System.ComponentModel.IContainer)
             container.Add(Me)

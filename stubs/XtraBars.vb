@@ -138,12 +138,6 @@ Namespace DevExpress.XtraBars.Docking
                 Select Case value
                     Case DockingStyle.Top
                         MyBase.Dock = DockStyle.Top
-                    Case DockingStyle.Bottom
-                        MyBase.Dock = DockStyle.Bottom
-                    Case DockingStyle.Left
-                        MyBase.Dock = DockStyle.Left
-                    Case DockingStyle.Right
-                        MyBase.Dock = DockStyle.Right
                     Case DockingStyle.Fill
                         MyBase.Dock = DockStyle.Fill
                     Case Else

@@ -9,35 +9,24 @@ Imports DevExpress.XtraTreeList.ViewInfo
 Namespace DevExpress.XtraTreeList
 
     Public Class VirtualTreeGetChildNodesInfo
-        Public Property Node As Object
         Public Property Children As IList
-
-        Public Sub New(ByVal node As Object)
-            Me.Node = node
-        End Sub
     End Class
 
     Public Class VirtualTreeGetCellValueInfo
-        Public Property Node As Object
-        Public Property Column As TreeListColumn
+        Public ReadOnly Property Column As TreeListColumn
         Public Property CellData As Object
 
-        Public Sub New(ByVal node As Object, ByVal column As TreeListColumn)
-            Me.Node = node
+        Public Sub New(ByVal column As TreeListColumn)
             Me.Column = column
         End Sub
     End Class
 
     Public Class VirtualTreeSetCellValueInfo
-        Public Property Node As Object
-        Public Property Column As TreeListColumn
-        Public Property OldCellData As Object
-        Public Property NewCellData As Object
+        Public ReadOnly Property Column As TreeListColumn
+        Public ReadOnly Property NewCellData As Object
 
-        Public Sub New(ByVal node As Object, ByVal column As TreeListColumn, ByVal oldCellData As Object, ByVal newCellData As Object)
-            Me.Node = node
+        Public Sub New(ByVal column As TreeListColumn, ByVal newCellData As Object)
             Me.Column = column
-            Me.OldCellData = oldCellData
             Me.NewCellData = newCellData
         End Sub
     End Class
@@ -45,33 +34,20 @@ Namespace DevExpress.XtraTreeList
     Public Class FocusedNodeChangedEventArgs
         Inherits EventArgs
         Public ReadOnly Property Node As TreeListNode
-        Public ReadOnly Property OldNode As TreeListNode
-
-        Public Sub New(ByVal oldNode As TreeListNode, ByVal node As TreeListNode)
-            Me.OldNode = oldNode
-            Me.Node = node
-        End Sub
-    End Class
-
-    Public Class BeforeDragNodeEventArgs
-        Inherits EventArgs
-        Public ReadOnly Property Node As TreeListNode
-        Public Property CanDrag As Boolean = True
 
         Public Sub New(ByVal node As TreeListNode)
             Me.Node = node
         End Sub
     End Class
 
+    Public Class BeforeDragNodeEventArgs
+        Inherits EventArgs
+        Public Property CanDrag As Boolean = True
+    End Class
+
     Public Class CalcNodeDragImageIndexEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Node As TreeListNode
         Public Property ImageIndex As Integer
-
-        Public Sub New(ByVal node As TreeListNode, ByVal imageIndex As Integer)
-            Me.Node = node
-            Me.ImageIndex = imageIndex
-        End Sub
     End Class
 
     Public Class GetSelectImageEventArgs
@@ -101,16 +77,14 @@ Namespace DevExpress.XtraTreeList
     Public Class CustomDrawNodeCellEventArgs
         Inherits EventArgs
         Public ReadOnly Property Node As TreeListNode
-        Public ReadOnly Property Column As TreeListColumn
         Public ReadOnly Property Graphics As Graphics
         Public ReadOnly Property Bounds As Rectangle
         Public ReadOnly Property CellText As String
         Public ReadOnly Property Appearance As AppearanceObject
         Public Property Handled As Boolean
 
-        Public Sub New(ByVal node As TreeListNode, ByVal column As TreeListColumn, ByVal graphics As Graphics, ByVal bounds As Rectangle, ByVal cellText As String, ByVal appearance As AppearanceObject)
+        Public Sub New(ByVal node As TreeListNode, ByVal graphics As Graphics, ByVal bounds As Rectangle, ByVal cellText As String, ByVal appearance As AppearanceObject)
             Me.Node = node
-            Me.Column = column
             Me.Graphics = graphics
             Me.Bounds = bounds
             Me.CellText = cellText
@@ -127,7 +101,7 @@ Namespace DevExpress.XtraTreeList
 
     Public Class TreeListHitInfo
         Public Property Node As TreeListNode
-        Public Property Column As TreeListColumn
+        Friend Property Column As TreeListColumn
         Friend Property OnButton As Boolean
     End Class
 
@@ -194,7 +168,7 @@ Namespace DevExpress.XtraTreeList
         Public Property ImageIndexFieldName As String = ""
         Public Property SelectImageList As ImageList
         Public Property TreeLevelWidth As Integer = 18
-        Public Property FocusedColumn As TreeListColumn
+        Private mFocusedColumn As TreeListColumn
 
         Public Sub New()
             Nodes = New TreeListNodes()
@@ -268,7 +242,7 @@ Namespace DevExpress.XtraTreeList
             node.ParentNode = parentNode
             Dim data As IVirtualTreeListData = TryCast(record, IVirtualTreeListData)
             If data IsNot Nothing Then
-                Dim info As New VirtualTreeGetChildNodesInfo(record)
+                Dim info As New VirtualTreeGetChildNodesInfo
                 data.VirtualTreeGetChildNodes(info)
                 If info.Children IsNot Nothing Then
                     For Each child As Object In info.Children
@@ -311,10 +285,10 @@ Namespace DevExpress.XtraTreeList
             Return node.ParentNode.Nodes
         End Function
 
-        Public Function GetCellText(ByVal node As TreeListNode, ByVal column As TreeListColumn) As String
+        Friend Function GetCellText(ByVal node As TreeListNode, ByVal column As TreeListColumn) As String
             Dim data As IVirtualTreeListData = TryCast(node.Record, IVirtualTreeListData)
             If data Is Nothing OrElse column Is Nothing Then Return ""
-            Dim info As New VirtualTreeGetCellValueInfo(node.Record, column)
+            Dim info As New VirtualTreeGetCellValueInfo(column)
             data.VirtualTreeGetCellValue(info)
             If info.CellData Is Nothing Then Return ""
             Return info.CellData.ToString()
@@ -355,7 +329,6 @@ Namespace DevExpress.XtraTreeList
             End Get
             Set(ByVal value As TreeListNode)
                 If value Is mFocusedNode Then Return
-                Dim oldNode As TreeListNode = mFocusedNode
                 mFocusedNode = value
                 Dim parent As TreeListNode = If(value Is Nothing, Nothing, value.ParentNode)
                 While parent IsNot Nothing
@@ -364,7 +337,7 @@ Namespace DevExpress.XtraTreeList
                 End While
                 UpdateScrollSize()
                 Invalidate()
-                RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(oldNode, value))
+                RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(value))
             End Set
         End Property
 
@@ -502,10 +475,10 @@ Namespace DevExpress.XtraTreeList
             Dim node As TreeListNode = cell.RowInfo.Node
             Dim appearance As New AppearanceObject
             appearance.Font = Font
-            appearance.TextOptions.VAlignment = VertAlignment.Center
+            appearance.TextOptions.VAlignment = VertAlignment.Top
             RaiseEvent NodeCellStyle(Me, New GetCustomNodeCellStyleEventArgs(node, cell.Column, appearance))
             Dim state As TreeNodeCellState = ViewInfo.CalcRowCellState(cell)
-            Dim args As New CustomDrawNodeCellEventArgs(node, cell.Column, g, cell.Bounds, GetCellText(node, cell.Column), appearance)
+            Dim args As New CustomDrawNodeCellEventArgs(node, g, cell.Bounds, GetCellText(node, cell.Column), appearance)
             RaiseEvent CustomDrawNodeCell(Me, args)
             If args.Handled Then Return
             Dim back As Color = appearance.BackColor
@@ -541,7 +514,7 @@ Namespace DevExpress.XtraTreeList
                 hit.Node.Expanded = Not hit.Node.Expanded
                 Return
             End If
-            If hit.Column IsNot Nothing Then FocusedColumn = hit.Column
+            If hit.Column IsNot Nothing Then mFocusedColumn = hit.Column
             FocusedNode = hit.Node
             mDragNode = hit.Node
             mDragStart = e.Location
@@ -553,7 +526,7 @@ Namespace DevExpress.XtraTreeList
             If Math.Abs(e.X - mDragStart.X) < SystemInformation.DragSize.Width AndAlso Math.Abs(e.Y - mDragStart.Y) < SystemInformation.DragSize.Height Then Return
             Dim node As TreeListNode = mDragNode
             mDragNode = Nothing
-            Dim args As New BeforeDragNodeEventArgs(node)
+            Dim args As New BeforeDragNodeEventArgs
             RaiseEvent BeforeDragNode(Me, args)
             If args.CanDrag Then
                 AllowDrop = True
@@ -568,7 +541,7 @@ Namespace DevExpress.XtraTreeList
 
         Protected Overrides Sub OnDragOver(ByVal e As DragEventArgs)
             MyBase.OnDragOver(e)
-            RaiseEvent CalcNodeDragImageIndex(Me, New CalcNodeDragImageIndexEventArgs(CalcHitInfo(PointToClient(New Point(e.X, e.Y))).Node, 0))
+            RaiseEvent CalcNodeDragImageIndex(Me, New CalcNodeDragImageIndexEventArgs)
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(ByVal e As MouseEventArgs)
@@ -591,7 +564,7 @@ Namespace DevExpress.XtraTreeList
             Dim index As Integer = rows.IndexOf(mFocusedNode)
             Select Case e.KeyCode
                 Case Keys.F2
-                    If mFocusedNode IsNot Nothing Then ShowCellEditor(mFocusedNode, FocusedColumn)
+                    If mFocusedNode IsNot Nothing Then ShowCellEditor(mFocusedNode, mFocusedColumn)
                 Case Keys.Up
                     If index > 0 Then FocusedNode = rows(index - 1)
                 Case Keys.Down
@@ -628,7 +601,7 @@ Namespace DevExpress.XtraTreeList
         Private Sub CellEditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             If e.KeyCode = Keys.Enter Then
                 Dim data As IVirtualTreeListData = TryCast(mEditNode.Record, IVirtualTreeListData)
-                Dim info As New VirtualTreeSetCellValueInfo(mEditNode.Record, mEditColumn, GetCellText(mEditNode, mEditColumn), mEditor.Text)
+                Dim info As New VirtualTreeSetCellValueInfo(mEditColumn, mEditor.Text)
                 CloseCellEditor()
                 If data IsNot Nothing Then data.VirtualTreeSetCellValue(info)
                 RefreshDataSource()
@@ -677,7 +650,6 @@ Namespace DevExpress.XtraTreeList.Columns
 
     Public Class TreeListColumn
         Public Property Name As String = ""
-        Public Property Caption As String = ""
         Public Property Width As Integer = 75
     End Class
 
@@ -795,7 +767,7 @@ Namespace DevExpress.XtraTreeList.ViewInfo
 
         Public Sub CalcViewInfo(ByVal g As Graphics, ByVal mousePos As Point, ByVal bounds As Rectangle)
             Me.Bounds = bounds
-            EditorViewInfo.Bounds = Rectangle.Inflate(bounds, -2, 0)
+            EditorViewInfo.Bounds = Rectangle.Inflate(bounds, -2, -2)
         End Sub
     End Class
 

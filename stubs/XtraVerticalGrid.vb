@@ -183,7 +183,6 @@ Namespace DevExpress.XtraVerticalGrid
             If TypeOf item Is RepositoryItemMemoEdit Then
                 text.Multiline = True
                 text.AcceptsReturn = True
-                text.ScrollBars = ScrollBars.Vertical
             Else
                 AddHandler text.KeyDown, AddressOf EditorKeyDown
             End If
@@ -304,15 +303,24 @@ Namespace DevExpress.XtraVerticalGrid
         Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
             MyBase.OnLayout(levent)
             Dim top As Integer = AutoScrollPosition.Y
-            Dim valueWidth As Integer = Math.Max(ClientSize.Width - RowHeaderWidth, 20)
+            Dim total As Integer = 0
+            For Each row As BaseRow In Rows
+                total += RowHeight(row)
+            Next
+            ' leaves room for the vertical scroll bar, so that no horizontal one is needed
+            Dim valueWidth As Integer = Math.Max(Width - RowHeaderWidth - If(total > Height, SystemInformation.VerticalScrollBarWidth, 0), 20)
             For Each row As BaseRow In Rows
                 If Not mEditors.ContainsKey(row) Then Continue For
-                Dim height As Integer = If(row.Height > 0, row.Height, 20)
+                Dim height As Integer = RowHeight(row)
                 mCaptions(row).Bounds = New Rectangle(0, top, RowHeaderWidth, height)
                 mEditors(row).Bounds = New Rectangle(RowHeaderWidth, top, valueWidth, height)
                 top += height
             Next
         End Sub
+
+        Private Shared Function RowHeight(ByVal row As BaseRow) As Integer
+            Return If(row.Height > 0, row.Height, 20)
+        End Function
     End Class
 
 End Namespace

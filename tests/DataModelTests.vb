@@ -280,13 +280,13 @@ Public Class DataModelTests
     End Sub
 
     Private Shared Function CellValue(ByVal record As TreeList.IVirtualTreeListData, ByVal columnName As String) As Object
-        Dim info As New VirtualTreeGetCellValueInfo(record, New TreeListColumn With {.Name = columnName})
+        Dim info As New VirtualTreeGetCellValueInfo(New TreeListColumn With {.Name = columnName})
         record.VirtualTreeGetCellValue(info)
         Return info.CellData
     End Function
 
     Private Shared Sub SetCellValue(ByVal record As TreeList.IVirtualTreeListData, ByVal columnName As String, ByVal value As Object)
-        record.VirtualTreeSetCellValue(New VirtualTreeSetCellValueInfo(record, New TreeListColumn With {.Name = columnName}, Nothing, value))
+        record.VirtualTreeSetCellValue(New VirtualTreeSetCellValueInfo(New TreeListColumn With {.Name = columnName}, value))
     End Sub
 
     <Fact>
