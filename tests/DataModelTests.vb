@@ -251,7 +251,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D7_XmlRoundTripRefilesCharacteristicsIntoGroups()
+    Public Sub D7_XmlRoundTripKeepsTheTreeAndItsGroups()
         Dim drawing As ExtCADDrawing = TestDrawing.RoundTrip(TestDrawing.Load())
 
         Dim sheet As ExtSheet = CType(drawing.Sheets(0), ExtSheet)
@@ -269,14 +269,32 @@ Public Class DataModelTests
         Assert.Equal(2, first.AttributeOccurrences)
         dimension.CopyChild(first, 1)
         Assert.Equal("1.2", CType(dimension.Children(1), ExtDrariViaCharacteristic).AttributeNumber)
+    End Sub
+
+    <Fact>
+    Public Sub D7_ResuscitateFilesAReadCharacteristicIntoItsGroup()
+        Dim drawing As ExtCADDrawing
+        Using reader As New IO.StreamReader(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "drawing.xml"))
+            drawing = New Xml.Serialization.XmlSerializer(GetType(ExtCADDrawing), DrariViaExample.Program.CharacteristicTypes).Deserialize(reader)
+        End Using
+        Dim view As ExtView = CType(CType(drawing.Sheets(0), ExtSheet).Views(0), ExtView)
+        Dim dimension As ExtCADAnnotation = view.CADAnnotations(0)
+        Assert.Empty(dimension.GetGroupedChildren())
+
+        For Each characteristic As ExtDrariViaCharacteristic In New ArrayList(dimension.Children)
+            characteristic.Parent = dimension
+            characteristic.resuscitate()
+        Next
+        Assert.Equal(2, dimension.GetGroupedChildren()(0).Count)
+        Assert.Equal(1, CType(dimension.Children(1), ExtDrariViaCharacteristic).SubGroupIndex)
 
         ' refiling twice, or a characteristic without an annotation, changes nothing
-        first.resuscitate()
+        CType(dimension.Children(0), ExtDrariViaCharacteristic).resuscitate()
         Assert.Equal(2, dimension.Children.Count)
-        Dim loose As New ExtNote(sheet, "loose", "L")
+        Dim loose As New ExtNote(view, "loose", "L")
         loose.resuscitate()
-        Assert.Same(sheet, loose.Parent)
-        Assert.Empty(dimension.GetGroupedChildrenWithID(1))
+        Assert.Same(view, loose.Parent)
+        Assert.Empty(view.Children.OfType(Of ExtNote)())
     End Sub
 
     Private Shared Function CellValue(ByVal record As TreeList.IVirtualTreeListData, ByVal columnName As String) As Object
