@@ -156,6 +156,7 @@ Namespace DevExpress.XtraTreeList
         Private mEditor As TextBox
         Private mEditNode As TreeListNode
         Private mEditColumn As TreeListColumn
+        Private mFocusedColumn As TreeListColumn
         Private WithEvents mScrollBar As New VScrollBar With {.Dock = DockStyle.Right, .Visible = False}
 
         Public ReadOnly Property Nodes As TreeListNodes
@@ -168,7 +169,6 @@ Namespace DevExpress.XtraTreeList
         Public Property ImageIndexFieldName As String = ""
         Public Property SelectImageList As ImageList
         Public Property TreeLevelWidth As Integer = 18
-        Private mFocusedColumn As TreeListColumn
 
         Public Sub New()
             Nodes = New TreeListNodes()
