@@ -161,7 +161,8 @@ Partial Public Class RalriLor
     Private Sub UpdateSourceToCurrentTreeListOrder(ByRef nodes As TreeListNodes)
         ' Writes the tree's on-screen order back into the data objects, e.g. after nodes are
         ' dragged. For each node at position i, its object is taken out of its parent's Children
-        ' and put back at index i, then the node's own child nodes get the same treatment. Root
+        ' and put back at index i, then the node's own child nodes get the same treatment, except
+        ' an annotation's characteristics, which go back into its groups (see below). Root
         ' objects with no parent are not moved, but their child nodes still are.
         If nodes IsNot Nothing AndAlso nodes.Count > 0 Then
             ' Nodes are handled from the last position down to 0. If i is past the end of Children
@@ -184,7 +185,25 @@ Partial Public Class RalriLor
                         End If
                     End If
                 End If
-                UpdateSourceToCurrentTreeListOrder(node.Nodes)
+                Dim annotation As ExtCADAnnotation = TryCast(cadObj, ExtCADAnnotation)
+                If annotation IsNot Nothing AndAlso annotation.GetGroupedChildren.Count > 0 Then
+                    ' An annotation's characteristics are filed back by group, not by position:
+                    ' neighbouring nodes of one group stay one group, and the groups follow the
+                    ' tree's order.
+                    Dim ordered As New ArrayList
+                    Dim groupNumber As Integer = -1
+                    Dim lastGroup As Integer = -1
+                    For Each childNode As TreeListNode In node.Nodes
+                        Dim characteristic As ExtDrariViaCharacteristic = mTreeList.GetDataRecordByNode(childNode)
+                        If characteristic.SubGroup <> lastGroup Then groupNumber += 1
+                        lastGroup = characteristic.SubGroup
+                        characteristic.SubGroup = groupNumber
+                        ordered.Add(characteristic)
+                    Next
+                    annotation.DrariViaCharacteristics = ordered
+                Else
+                    UpdateSourceToCurrentTreeListOrder(node.Nodes)
+                End If
             Next
         End If
     End Sub

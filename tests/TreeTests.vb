@@ -216,6 +216,68 @@ Public Class TreeTests
         End Using
     End Sub
 
+    Private Shared Function Numbered(ByVal annotation As ExtCADAnnotation) As String()
+        Return annotation.Children.Cast(Of ExtDrariViaCharacteristic)().Select(Function(c) c.AttributeNumber & ":" & c.ValueString).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Starts a drag of the node with the mouse, tells whether the control lets it go on, and
+    ''' stops it there.
+    ''' </summary>
+    Private Shared Function DragAllowed(ByVal host As HostedControl, ByVal node As TreeListNode) As Boolean
+        Dim allowed As Boolean
+        Dim handler As BeforeDragNodeEventHandler = Sub(sender, e)
+                                                        allowed = e.CanDrag
+                                                        e.CanDrag = False
+                                                    End Sub
+        AddHandler host.Tree.BeforeDragNode, handler
+        Dim pt As Point = RowPoint(host.Tree, node)
+        Raise(host.Tree, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, pt.X, pt.Y, 0))
+        Raise(host.Tree, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, pt.X + 20, pt.Y, 0))
+        RemoveHandler host.Tree.BeforeDragNode, handler
+        Return allowed
+    End Function
+
+    <Fact>
+    Public Sub C10_AMoveElsewhereKeepsAnAnnotationsGroupOfThree()
+        Using host As New HostedControl()
+            Dim view As ExtView = CType(host.Drawing.Sheets(0), ExtSheet).Views(0)
+            Dim d2 As ExtCADAnnotation = view.Children(1)
+            Dim characteristic As ExtDrariViaCharacteristic = d2.Children(0)
+            characteristic.AttributeOccurrences = 3
+            host.Control.CopySubItem(characteristic)
+            host.Control.UpdateDataControls()
+            Dim members As Object() = d2.Children.ToArray()
+
+            host.Control.MoveItem(host.NodeOf(view.Children(2)).Id, host.NodeOf(view.Children(0)).Id)
+            Assert.Equal(members, d2.Children.ToArray())
+            Assert.Equal(1, d2.GetGroupedChildren().Count)
+            Assert.Equal(New String() {"3.1", "3.2", "3.3"}, members.Cast(Of ExtDrariViaCharacteristic)().Select(Function(c) c.AttributeNumber).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub C10_SubNotesOfAnExplodedNoteTakeTheTreesOrder()
+        Using host As New HostedControl()
+            Dim note As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "Note1")
+            host.Control.CreateSubItems(note, ExtNoteProcessor.SplitNote(CType(note.Children(0), ExtNote), ""))
+            host.Control.UpdateDataControls()
+            host.Control.ExpandAll()
+            Dim first As Object = note.Children(0), second As Object = note.Children(1), third As Object = note.Children(2)
+
+            host.Control.MoveItem(host.NodeOf(third).Id, host.NodeOf(first).Id)
+            Assert.Equal(New String() {"4.1:3. FINISH: ANODIZE BLACK", "4.2:1. DEBURR ALL EDGES", "4.3:2. BREAK SHARP CORNERS 0.5 MAX"}, Numbered(note))
+            Assert.Equal(New Integer() {1, 1, 1}, note.GetGroupedChildren().Select(Function(group) group.Count).ToArray())
+            host.NodeOf(CType(host.Drawing.Sheets(0), ExtSheet).Views(0)).Expanded = False
+            Assert.True(DragAllowed(host, host.NodeOf(second)))
+
+            Dim target As Point = host.Tree.PointToScreen(RowPoint(host.Tree, host.NodeOf(third)))
+            Raise(host.Tree, "OnDragDrop", New DragEventArgs(New DataObject(host.NodeOf(second)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
+            Assert.Equal(New Object() {second, third, first}, note.Children.ToArray())
+            Assert.Equal(New String() {"4.1", "4.2", "4.3"}, Numbered(note).Select(Function(text) text.Split(":"c)(0)).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub C11_CellEditWritesThroughTheRecord()
         Using host As New HostedControl()
