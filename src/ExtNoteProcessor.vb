@@ -63,7 +63,7 @@ Public Class ExtNoteProcessor
             For i As Integer = 1 To subNotes.Count - 1
                 Dim note As ExtNote = CType(ExtDrariViaCharacteristic.Copy(subNotes.Item(i), False, False), ExtNote)
                 newText.AppendLine()
-                newText.AppendLine(note.ValueString)
+                newText.Append(note.ValueString)
             Next
 
             ReturnNote.ValueString = newText.ToString()

@@ -23,6 +23,14 @@ Public Class ToolStripItemLabelComboBox
         flp.Controls.Add(mComboBox)
         ' GrowOnly lets the panel widen to fit its children but never shrink.
         flp.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowOnly
+        flp.AutoSize = True
+        flp.WrapContents = False
+    End Sub
+    Protected Overrides Sub OnBoundsChanged()
+        ' The menu does not lay out the panel it hosts, so the panel takes its preferred size
+        ' here, once its label has the menu's font.
+        Me.Control.Size = Me.Control.PreferredSize
+        MyBase.OnBoundsChanged()
     End Sub
     Private WithEvents mComboBox As ComboBox
     Private mLabel As Label

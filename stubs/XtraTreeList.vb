@@ -201,6 +201,7 @@ Namespace DevExpress.XtraTreeList
                 Return mDataSource
             End Get
             Set(ByVal value As Object)
+                If value Is mDataSource Then Return
                 mDataSource = value
                 FocusedNode = Nothing
                 Nodes.Clear()
@@ -211,7 +212,8 @@ Namespace DevExpress.XtraTreeList
 
         ''' <summary>
         ''' Rebuilds the nodes from the data. A record that had a node keeps that node, with its Id
-        ''' and expanded state, and the focus stays on it while its record is still in the data.
+        ''' and expanded state, and the focus stays on it while its record is still in the data, or
+        ''' else goes to the nearest parent that is.
         ''' </summary>
         Public Sub RefreshDataSource()
             CloseCellEditor()
@@ -225,7 +227,11 @@ Namespace DevExpress.XtraTreeList
                 Nodes.Add(BuildNode(root, Nothing, oldNodes))
             End If
             ' nodes left in oldNodes lost their records
-            If mFocusedNode IsNot Nothing AndAlso oldNodes.ContainsValue(mFocusedNode) Then FocusedNode = Nothing
+            Dim focusTarget As TreeListNode = mFocusedNode
+            While focusTarget IsNot Nothing AndAlso oldNodes.ContainsValue(focusTarget)
+                focusTarget = focusTarget.ParentNode
+            End While
+            FocusedNode = focusTarget
             UpdateScrollSize()
             Invalidate()
         End Sub
@@ -610,6 +616,8 @@ Namespace DevExpress.XtraTreeList
                 CloseCellEditor()
                 e.Handled = True
             End If
+            ' Enter and Escape close the editor; the tree takes the focus back.
+            If e.Handled Then Focus()
         End Sub
 
         Private Sub CellEditorLeave(ByVal sender As Object, ByVal e As EventArgs)

@@ -217,7 +217,7 @@ Public Class DataModelTests
 
         Dim merged As ExtNote = ExtNoteProcessor.MergeNotes(byLines)
         Assert.Equal("5", merged.AttributeNumber)
-        Assert.Equal(New String() {"DEBURR", "BREAK EDGES", "PAINT"}, merged.ValueString.Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Equal("DEBURR" & Environment.NewLine & "BREAK EDGES" & Environment.NewLine & "PAINT", merged.ValueString)
         Assert.Null(ExtNoteProcessor.MergeNotes(New ArrayList))
     End Sub
 

@@ -115,6 +115,10 @@ Public Class TreeTests
             Dim gtol As ExtDrariViaCharacteristic = TestDrawing.Annotation(host.Drawing, "GTOL1").Children(0)
             Click(host.Tree, host.NodeOf(gtol), MouseButtons.Right)
             Assert.True(host.Control.contextMenuItemKey.Checked)
+            For Each item As ToolStripItemLabelComboBox In host.Control.TreeListMenuStrip.Items.OfType(Of ToolStripItemLabelComboBox)()
+                Assert.True(item.ComboBox.Left >= item.Label.Right AndAlso item.ComboBox.Top < item.Label.Bottom, item.Label.Text & " beside its label")
+                Assert.True(item.ComboBox.Right <= item.Control.ClientSize.Width, item.Label.Text & " inside its panel")
+            Next
             Assert.Equal(ExtAttributeClassification_e.Critical, MenuCombo(host, "Classification").SelectedItem)
             host.Events()
             MenuCombo(host, "Classification").SelectedItem = ExtAttributeClassification_e.Minor
@@ -147,6 +151,8 @@ Public Class TreeTests
             view.Expanded = False
             Click(host.Tree, host.NodeOf(missing), MouseButtons.Right)
             host.Control.contextMenuItemAcceptAll.PerformClick()
+            Assert.True(host.NodeOf(CType(host.Drawing.Sheets(0), ExtSheet).Views(0)).Expanded)
+            Assert.NotNull(host.Tree.FocusedNode)
             Assert.Empty(missingAnnotation.Children)
             Assert.Null(host.NodeOf(missing))
             Dim events As String() = host.Events()
@@ -292,6 +298,7 @@ Public Class TreeTests
             Raise(editor, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("2X R3.50", characteristic.ValueString)
             Assert.Empty(host.Tree.Controls.OfType(Of TextBox)())
+            Assert.True(host.Tree.Focused)
 
             ' F2 edits the focused cell again; Escape drops the edit
             Raise(host.Tree, "OnKeyDown", New KeyEventArgs(Keys.F2))
