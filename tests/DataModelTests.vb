@@ -195,14 +195,6 @@ Public Class DataModelTests
         Assert.Equal(1, first.AttributeOccurrences)
     End Sub
 
-    Private Shared Function Texts(ByVal notes As ArrayList) As String()
-        Dim result As New List(Of String)
-        For Each note As ExtNote In notes
-            result.Add(note.AttributeNumber & ":" & note.ValueString)
-        Next
-        Return result.ToArray()
-    End Function
-
     <Fact>
     Public Sub D5_SplitNoteByLinesOrCriteriaAndMerge()
         Dim note As New ExtNote(Nothing, "Note", "N") With {.AttributeNumber = "5.2", .ValueString = "DEBURR" & vbLf & vbLf & "BREAK EDGES" & vbCrLf & "PAINT"}

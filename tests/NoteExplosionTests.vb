@@ -3,10 +3,6 @@
 ''' </summary>
 Public Class NoteExplosionTests
 
-    Private Shared Function Texts(ByVal notes As IEnumerable) As String()
-        Return notes.Cast(Of ExtNote)().Select(Function(note) note.AttributeNumber & ":" & note.ValueString).ToArray()
-    End Function
-
     Private Shared Function OpenExplode(ByVal host As HostedControl, ByVal action As Action(Of ExtNoteExplosionForm)) As DialogDriver(Of ExtNoteExplosionForm)
         Click(host.Tree, host.NodeOf(TestDrawing.Annotation(host.Drawing, "Note1")), MouseButtons.Right)
         Assert.True(host.Control.contextMenuItemNoteSplit.Available)

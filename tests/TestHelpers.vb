@@ -23,6 +23,13 @@ Public Module TestDrawing
         End Try
     End Function
 
+    ''' <summary>
+    ''' Each characteristic as "number:value".
+    ''' </summary>
+    Public Function Texts(ByVal characteristics As IEnumerable) As String()
+        Return characteristics.Cast(Of ExtDrariViaCharacteristic)().Select(Function(c) c.AttributeNumber & ":" & c.ValueString).ToArray()
+    End Function
+
     Public Function Annotation(ByVal drawing As ExtCADDrawing, ByVal name As String) As ExtCADAnnotation
         For Each characteristic As ExtDrariViaCharacteristic In DrariViaExample.Program.Characteristics(drawing)
             If characteristic.Parent.Name = name Then Return CType(characteristic.Parent, ExtCADAnnotation)

@@ -222,10 +222,6 @@ Public Class TreeTests
         End Using
     End Sub
 
-    Private Shared Function Numbered(ByVal annotation As ExtCADAnnotation) As String()
-        Return annotation.Children.Cast(Of ExtDrariViaCharacteristic)().Select(Function(c) c.AttributeNumber & ":" & c.ValueString).ToArray()
-    End Function
-
     ''' <summary>
     ''' Starts a drag of the node with the mouse, tells whether the control lets it go on, and
     ''' stops it there.
@@ -272,7 +268,7 @@ Public Class TreeTests
             Dim first As Object = note.Children(0), second As Object = note.Children(1), third As Object = note.Children(2)
 
             host.Control.MoveItem(host.NodeOf(third).Id, host.NodeOf(first).Id)
-            Assert.Equal(New String() {"4.1:3. FINISH: ANODIZE BLACK", "4.2:1. DEBURR ALL EDGES", "4.3:2. BREAK SHARP CORNERS 0.5 MAX"}, Numbered(note))
+            Assert.Equal(New String() {"4.1:3. FINISH: ANODIZE BLACK", "4.2:1. DEBURR ALL EDGES", "4.3:2. BREAK SHARP CORNERS 0.5 MAX"}, Texts(note.Children))
             Assert.Equal(New Integer() {1, 1, 1}, note.GetGroupedChildren().Select(Function(group) group.Count).ToArray())
             host.NodeOf(CType(host.Drawing.Sheets(0), ExtSheet).Views(0)).Expanded = False
             Assert.True(DragAllowed(host, host.NodeOf(second)))
@@ -280,7 +276,7 @@ Public Class TreeTests
             Dim target As Point = host.Tree.PointToScreen(RowPoint(host.Tree, host.NodeOf(third)))
             Raise(host.Tree, "OnDragDrop", New DragEventArgs(New DataObject(host.NodeOf(second)), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
             Assert.Equal(New Object() {second, third, first}, note.Children.ToArray())
-            Assert.Equal(New String() {"4.1", "4.2", "4.3"}, Numbered(note).Select(Function(text) text.Split(":"c)(0)).ToArray())
+            Assert.Equal(New String() {"4.1", "4.2", "4.3"}, Texts(note.Children).Select(Function(text) text.Split(":"c)(0)).ToArray())
         End Using
     End Sub
 
