@@ -59,8 +59,7 @@
         End Get
         Set(ByVal value As ArrayList)
             ' Every item is re-added through AddChild, so each characteristic's own SubGroup
-            ' rebuilds the groups. Items must arrive in group order, or group numbers and
-            ' positions will not line up.
+            ' rebuilds the groups. Inside a group, items keep the order they arrive in.
             mGroupedChildren.Clear()
             If Not value Is Nothing Then
                 For childIndex As Integer = 0 To value.Count - 1
@@ -92,15 +91,13 @@
             ' add the child to the corresponding child group -> create a group if it is non existent
             Dim group As ArrayList
 
-            ' A SubGroup at or past the end appends exactly one new group, and SubGroup is not
-            ' rewritten. With 2 groups, SubGroup 5 lands in group 2. A negative SubGroup makes
-            ' Item throw.
-            If characteristic.SubGroup >= mGroupedChildren.Count Then
-                group = New ArrayList
-                mGroupedChildren.Add(group)
-            Else
-                group = mGroupedChildren.Item(characteristic.SubGroup)
-            End If
+            ' A SubGroup at or past the end adds empty groups up to it, so the characteristic
+            ' lands in the group its SubGroup names. With 2 groups, SubGroup 5 lands in group 5.
+            ' A negative SubGroup makes Item throw.
+            Do While characteristic.SubGroup >= mGroupedChildren.Count
+                mGroupedChildren.Add(New ArrayList)
+            Loop
+            group = mGroupedChildren.Item(characteristic.SubGroup)
             ' ArrayList.Add returns the new position, which becomes SubGroupIndex.
             Dim Subgroupindex As Integer = group.Add(characteristic)
             characteristic.SubGroupIndex = Subgroupindex

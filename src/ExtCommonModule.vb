@@ -43,7 +43,7 @@ Module ExtCommonModule
 
     Public Const HH_DISPLAY_TOPIC As Long = &H0&
     Public Const HH_HELP_CONTEXT As Long = &HF
-    Public Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As Long, ByVal pszFile As String, ByVal uCommand As Long, ByVal dwData As Long) As Long
+    Public Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwndCaller As IntPtr, ByVal pszFile As String, ByVal uCommand As Integer, ByVal dwData As IntPtr) As IntPtr
     Public Declare Function IsWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
 #End Region
 
@@ -84,7 +84,7 @@ Module ExtCommonModule
 #End Region
 
 #Region " Global & Local Function Prototype Declarations "
-    <DllImport("gdi32.dll", CharSet:=CharSet.Unicode, CallingConvention:=CallingConvention.ThisCall)> _
+    <DllImport("gdi32.dll", CharSet:=CharSet.Unicode, CallingConvention:=CallingConvention.Winapi)> _
 Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         'If enable is true, then under Vista or later, the call will create a default
         'EUDC entry in the registry as required for SBCS encodings 1250-1258, 874, 932, 949, and 950 
@@ -385,8 +385,10 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         Dim matchCollection As MatchCollection = RegexIxGdt2ArialEscapes.Matches(value)
         If matchCollection.Count > 0 Then
             Dim i As Integer
-            For i = 0 To matchCollection.Count - 1
-                valueFormatted = valueFormatted.Replace(matchCollection.Item(i).Value, ConvertP22Char2Arial(matchCollection.Item(i).Value))
+            ' Each match is replaced at its own place, from the last one back, so a character that
+            ' one replacement produces is not converted again by another.
+            For i = matchCollection.Count - 1 To 0 Step -1
+                valueFormatted = valueFormatted.Remove(matchCollection.Item(i).Index, matchCollection.Item(i).Length).Insert(matchCollection.Item(i).Index, ConvertP22Char2Arial(matchCollection.Item(i).Value))
             Next
         End If
         Return valueFormatted
@@ -528,21 +530,22 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     End Function
 
     ''' <summary>
-    ''' Looks only at the end of the trimmed value and strips every trailing repeat, e.g. "10ww "
-    ''' gives "10". When no symbol is found, value is left untouched and False is returned.
+    ''' Looks only at the start of the trimmed value, where AddDimensionSymbol puts the symbol, and
+    ''' strips every leading repeat, e.g. " ww10" gives "10". When no symbol is found, value is left
+    ''' untouched and False is returned.
     ''' </summary>
     Public Function RemoveDimensionSymbol(ByRef value As String, ByVal subType As ExtAttributeSubType_e) As Boolean
         Dim removed As Boolean = False
         If Not String.IsNullOrEmpty(value) Then
             Select Case subType
                 Case ExtAttributeSubType_e.Diameter
-                    If value.TrimEnd.EndsWith("w") Then
-                        value = value.TrimEnd.TrimEnd("w"c)
+                    If value.TrimStart.StartsWith("w") Then
+                        value = value.TrimStart.TrimStart("w"c)
                         removed = True
                     End If
                 Case ExtAttributeSubType_e.Radial
-                    If value.TrimEnd.EndsWith("R") Then
-                        value = value.TrimEnd.TrimEnd("R"c)
+                    If value.TrimStart.StartsWith("R") Then
+                        value = value.TrimStart.TrimStart("R"c)
                         removed = True
                     End If
             End Select
@@ -689,7 +692,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
                 convertedValue = Nothing
                 Select Case value.Chars(i)
                     Case "/"c
-                        convertedValue = "\"
+                        convertedValue = ChrW(&HB0) '°
                     Case ChrW(&H2013)
                         convertedValue = "("
                     Case ChrW(&H2014)
@@ -730,6 +733,8 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
                 If (convertedValue IsNot Nothing) Then
                     valueFormatted.Append(convertedValue)
+                Else
+                    valueFormatted.Append(value.Chars(i))
                 End If
 
             Next
@@ -781,8 +786,8 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
     ''' <summary>
     ''' The adjustment is scaled by 10 and added to the part after the dot, with CInt rounding half
-    ''' to even. Examples: "3.2" with 0.1 gives "3.3", "3" with 0.1 gives "3.1", and "3.1" with -0.1
-    ''' gives "3", since a zero decimal part is dropped.
+    ''' to even. Examples: "3.2" with 0.1 gives "3.3", "3" with 0.1 gives "3.1", "3.1" with -0.1
+    ''' gives "3", since a zero decimal part is dropped, and "3" with -0.1 borrows one to give "2.9".
     ''' </summary>
     Public Function AdjustStringNumber(ByVal charNoString As String, ByVal adjustmentAmount As Double) As String
         Dim decimalVal As Integer
@@ -799,8 +804,8 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
         ' if decimal val positive, leave alone. else subtract one from intVal and set logic value for decimalval
         If workingDecimalVal < 0 Then
-            intVal = intVal + CInt(adjustmentAmount)
-            decimalVal = decimalVal + CInt(adjustmentAmount - CInt(adjustmentAmount * 10))
+            intVal = intVal - 1
+            decimalVal = workingDecimalVal + 10
         Else
             decimalVal = workingDecimalVal
         End If
@@ -889,7 +894,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
             Dim dotIdx As Integer = stringToIncrement.IndexOf(".")
             If dotIdx <> -1 Then
                 If Integer.TryParse(stringToIncrement.Substring(dotIdx + 1), decimalVal) Then
-                    retVal = (decimalVal + 1).ToString
+                    retVal = stringToIncrement.Substring(0, dotIdx + 1) & (decimalVal + 1).ToString
                 End If
             Else
                 If Integer.TryParse(stringToIncrement, intVal) Then
@@ -1106,8 +1111,10 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
                 enabled = SafelyEnableEUDC(False) ' Temporarily suspend use of the EUDC
                 For itr As Integer = 0 To usersArray.Length - 1
                     ' A hive that cannot be opened gives Nothing here, which then fails inside
-                    ' CreateRegistryKey and ends the loop.
-                    CreateEUDCRegistryEntryForUser(usersReg.OpenSubKey(usersArray(itr), True))
+                    ' CreateRegistryKey and ends the loop. Each opened hive is closed again.
+                    Using userKey As RegistryKey = usersReg.OpenSubKey(usersArray(itr), True)
+                        CreateEUDCRegistryEntryForUser(userKey)
+                    End Using
                 Next
             End If
         Catch exp As Exception
@@ -1131,7 +1138,9 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
             If usersArray IsNot Nothing Then
                 enabled = SafelyEnableEUDC(False) ' Temporarily suspend use of the EUDC
                 For itr As Integer = 0 To usersArray.Length - 1
-                    RemoveEUDCRegistryEntryForUser(usersReg.OpenSubKey(usersArray(itr), True))
+                    Using userKey As RegistryKey = usersReg.OpenSubKey(usersArray(itr), True)
+                        RemoveEUDCRegistryEntryForUser(userKey)
+                    End Using
                 Next
             End If
         Catch exp As Exception
@@ -1215,7 +1224,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         Dim stringValue As String = compareValue.ToString()
 
         If Not String.IsNullOrEmpty(stringValue) Then
-            Dim fractionalIndex As Integer = stringValue.IndexOf(compareValue)
+            Dim fractionalIndex As Integer = stringValue.IndexOf(ExtCommonModule.DECIMALSEPARATOR)
 
             If fractionalIndex <> -1 Then
                 Dim fractionalSpecifierInPower As Integer
@@ -1256,6 +1265,9 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
             numerator = Math.Abs(numerator)
         End If
         denominator = Maxd / cd
+        ' A fraction that rounds up to a whole unit carries into the whole part: 2.99 with 16
+        ' gives "3".
+        If Math.Abs(numerator) = denominator Then Return (remainder + Math.Sign(num)).ToString
         If remainder <> 0 Then
             Return remainder.ToString & " " & numerator.ToString & "/" & denominator.ToString
         Else

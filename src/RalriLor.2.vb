@@ -258,9 +258,9 @@ Partial Public Class RalriLor
                     ' GTOL values use the frame font and all other characteristics the plain font,
                     ' both at 10 points.
                     If TypeOf SelectItemByNode Is ExtGTOL Then
-                        memoEditValue.Appearance.Font = New Drawing.Font(GDT_FRAMES_FONT, 10, FontStyle.Regular)
+                        memoEditValue.Appearance.Font = mGdtFramesFont
                     Else
-                        memoEditValue.Appearance.Font = New Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                        memoEditValue.Appearance.Font = mGdtNoFramesFont
                     End If
                 End If
             End If
@@ -307,9 +307,9 @@ Partial Public Class RalriLor
                     mPropGrid.SelectedObject = SelectItem
                     mPropGrid.Visible = True
                     If TypeOf SelectItem Is ExtGTOL Then
-                        memoEditValue.Appearance.Font = New Drawing.Font(GDT_FRAMES_FONT, 10, FontStyle.Regular)
+                        memoEditValue.Appearance.Font = mGdtFramesFont
                     Else
-                        memoEditValue.Appearance.Font = New Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                        memoEditValue.Appearance.Font = mGdtNoFramesFont
                     End If
                 End If
             End If

@@ -68,25 +68,28 @@ Partial Public Class RalriLor
                 mInitialized = False
                 mTreeList.BeginUpdate()
                 mPropGrid.BeginUpdate()
-                ' Key is set on the annotation that owns a characteristic, never on the
-                ' characteristic itself.
-                If fieldName.Equals("Key") AndAlso TypeOf dataRecord Is ExtDrariViaCharacteristic Then dataRecord = dataRecord.Parent
+                Try
+                    ' Key is set on the annotation that owns a characteristic, never on the
+                    ' characteristic itself.
+                    If fieldName.Equals("Key") AndAlso TypeOf dataRecord Is ExtDrariViaCharacteristic Then dataRecord = dataRecord.Parent
 
-                If TypeOf dataRecord Is ExtCADDocument Then
-                    ProcessCADDocumentChildren(CType(dataRecord, ExtCADDocument), fieldName, fieldValue)
-                ElseIf TypeOf dataRecord Is ExtSheet Then
-                    ProcessSheet(CType(dataRecord, ExtSheet), fieldName, fieldValue)
-                ElseIf TypeOf dataRecord Is ExtView Then
-                    ProcessView(CType(dataRecord, ExtView), fieldName, fieldValue)
-                ElseIf TypeOf dataRecord Is ExtCADAnnotation Then
-                    ProcessCADAnnotation(CType(dataRecord, ExtCADAnnotation), fieldName, fieldValue)
-                ElseIf TypeOf dataRecord Is ExtDrariViaCharacteristic Then
-                    ProcessIXCharacteristic(CType(dataRecord, ExtDrariViaCharacteristic), fieldName, fieldValue)
-                End If
-                ' EndUpdate comes before RefreshDataSource so the reload runs only once, after all
-                ' changes are made.
-                mTreeList.EndUpdate()
-                mPropGrid.EndUpdate()
+                    If TypeOf dataRecord Is ExtCADDocument Then
+                        ProcessCADDocumentChildren(CType(dataRecord, ExtCADDocument), fieldName, fieldValue)
+                    ElseIf TypeOf dataRecord Is ExtSheet Then
+                        ProcessSheet(CType(dataRecord, ExtSheet), fieldName, fieldValue)
+                    ElseIf TypeOf dataRecord Is ExtView Then
+                        ProcessView(CType(dataRecord, ExtView), fieldName, fieldValue)
+                    ElseIf TypeOf dataRecord Is ExtCADAnnotation Then
+                        ProcessCADAnnotation(CType(dataRecord, ExtCADAnnotation), fieldName, fieldValue)
+                    ElseIf TypeOf dataRecord Is ExtDrariViaCharacteristic Then
+                        ProcessIXCharacteristic(CType(dataRecord, ExtDrariViaCharacteristic), fieldName, fieldValue)
+                    End If
+                Finally
+                    ' EndUpdate comes before RefreshDataSource so the reload runs only once, after
+                    ' all changes are made. It runs even when a Process routine throws.
+                    mTreeList.EndUpdate()
+                    mPropGrid.EndUpdate()
+                End Try
                 mTreeList.RefreshDataSource()
                 mPropGrid.Refresh()
 
@@ -109,17 +112,20 @@ Partial Public Class RalriLor
 
             mTreeList.BeginUpdate()
             mPropGrid.BeginUpdate()
-            dataObject = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
-            ' A state change on a characteristic is applied to its parent node's record. This
-            ' parent lookup needs a focused node; without one it throws and the error box is
-            ' shown.
-            If TypeOf dataObject Is ExtDrariViaCharacteristic Then
-                dataObject = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode.ParentNode)
-            End If
-            Dim oldState As ExtCADObjectState = dataObject.State
-            UpdateCADObject(dataObject, "STATE", cadObjectState)
-            mTreeList.EndUpdate()
-            mPropGrid.EndUpdate()
+            Try
+                dataObject = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
+                ' A state change on a characteristic is applied to its parent node's record. This
+                ' parent lookup needs a focused node; without one it throws and the error box is
+                ' shown, after both controls leave update mode.
+                If TypeOf dataObject Is ExtDrariViaCharacteristic Then
+                    dataObject = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode.ParentNode)
+                End If
+                Dim oldState As ExtCADObjectState = dataObject.State
+                UpdateCADObject(dataObject, "STATE", cadObjectState)
+            Finally
+                mTreeList.EndUpdate()
+                mPropGrid.EndUpdate()
+            End Try
 
             UpdateDataControls()
 
@@ -139,9 +145,12 @@ Partial Public Class RalriLor
             If TypeOf dataObject Is ExtCADDocument Then
                 mTreeList.BeginUpdate()
                 mPropGrid.BeginUpdate()
-                UpdateCADObject(dataObject, "STATE", cadObjectState)
-                mTreeList.EndUpdate()
-                mPropGrid.EndUpdate()
+                Try
+                    UpdateCADObject(dataObject, "STATE", cadObjectState)
+                Finally
+                    mTreeList.EndUpdate()
+                    mPropGrid.EndUpdate()
+                End Try
 
                 UpdateDataControls()
 
@@ -425,6 +434,7 @@ Partial Public Class RalriLor
                 RaiseEvent TreeNodesChanged(Me, mTreeList.FocusedNode.Id)
             End If
         End If
+        noteSplit.Dispose()
     End Sub
 
     Private Sub QtySplitMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles contextMenuItemQtySplit.Click

@@ -219,14 +219,14 @@ Partial Public Class RalriLor
             If e.Row.Equals(rowValue) Then
                 Dim obj As Object = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
                 If TypeOf obj Is ExtGTOL Then
-                    e.Appearance.Font = New System.Drawing.Font(GDT_FRAMES_FONT, 10, FontStyle.Regular)
+                    e.Appearance.Font = mGdtFramesFont
                 ElseIf TypeOf obj Is ExtDrariViaCharacteristic Then
-                    e.Appearance.Font = New System.Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                    e.Appearance.Font = mGdtNoFramesFont
                 ElseIf TypeOf obj Is ExtCADAnnotation Then
                     If CType(obj, ExtCADAnnotation).Type = ExtAttributeType_e.GTOL Then
-                        e.Appearance.Font = New System.Drawing.Font(GDT_FRAMES_FONT, 10, FontStyle.Regular)
+                        e.Appearance.Font = mGdtFramesFont
                     Else
-                        e.Appearance.Font = New System.Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                        e.Appearance.Font = mGdtNoFramesFont
                     End If
                 End If
             End If
@@ -293,6 +293,8 @@ Partial Public Class RalriLor
                         e.Graphics.FillRectangle(brushBackground, e.Bounds)
                         Dim x As New System.Drawing.RectangleF(e.Bounds.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
                         e.Graphics.DrawString(e.CellText, e.Appearance.Font, brushForeground, x, e.Appearance.GetStringFormat)
+                        brushBackground.Dispose()
+                        brushForeground.Dispose()
                         e.Handled = True
                     End If
                 End If
@@ -317,11 +319,11 @@ Partial Public Class RalriLor
             If e.Column.Name = "ValueString" Then
                 adoCADobjType = adoCADobj.GetType()
                 If TypeOf adoCADobj Is ExtGTOL Then
-                    e.Appearance.Font = New System.Drawing.Font(GDT_FRAMES_FONT, 10, FontStyle.Regular)
+                    e.Appearance.Font = mGdtFramesFont
                 ElseIf TypeOf adoCADobj Is ExtDrariViaCharacteristic Then
-                    e.Appearance.Font = New System.Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                    e.Appearance.Font = mGdtNoFramesFont
                 ElseIf TypeOf adoCADobj Is ExtCADAnnotation Then
-                    e.Appearance.Font = New System.Drawing.Font(GDT_NOFRAMES_FONT, 10, FontStyle.Regular)
+                    e.Appearance.Font = mGdtNoFramesFont
                 End If
             End If
 

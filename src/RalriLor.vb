@@ -83,6 +83,12 @@ Partial Public Class RalriLor
     ''' other assemblies only after they are rebuilt.
     ''' </summary>
     Public Const GDT_FONT_SIZE As Integer = 10
+    ''' <summary>
+    ''' One font of each family serves every cell and the value editor, so painting and selecting
+    ''' make no new fonts.
+    ''' </summary>
+    Private Shared ReadOnly mGdtFramesFont As New Drawing.Font(GDT_FRAMES_FONT, GDT_FONT_SIZE, FontStyle.Regular)
+    Private Shared ReadOnly mGdtNoFramesFont As New Drawing.Font(GDT_NOFRAMES_FONT, GDT_FONT_SIZE, FontStyle.Regular)
 
     ''' <summary>
     ''' Each label-and-combo tool strip item is kept privately, while its ComboBox is declared

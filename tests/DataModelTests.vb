@@ -51,11 +51,12 @@ Public Class DataModelTests
         Dim annotation As ExtCADAnnotation = NewAnnotation(Nothing, "A1")
         Dim a As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "a", "a"), 0)
         Dim b As ExtDrariViaCharacteristic = Link(annotation, New ExtGTOL(Nothing, "b", "b"), 1)
-        ' a SubGroup past the end appends exactly one group
+        ' a SubGroup past the end lands in the group it names
         Dim c As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "c", "c"), 5)
 
         Assert.Equal(ExtAttributeType_e.Feature, annotation.Type)
-        Assert.Equal(3, annotation.GetGroupedChildren().Count)
+        Assert.Equal(6, annotation.GetGroupedChildren().Count)
+        Assert.Equal(New Object() {c}, annotation.GetGroupedChildren()(5).ToArray())
         Assert.Equal(New Object() {b}, annotation.GetGroupedChildrenWithID(1).ToArray())
         Assert.Empty(annotation.GetGroupedChildrenWithID(7))
 
@@ -64,7 +65,7 @@ Public Class DataModelTests
         annotation.InsertChild(d, 1)
         Assert.Equal(New Object() {a, d, b, c}, annotation.Children.ToArray())
         Assert.Equal(1, b.SubGroupIndex)
-        Assert.Equal(2, c.SubGroup)
+        Assert.Equal(5, c.SubGroup)
 
         ' an unknown characteristic: its group number comes back, the groups stay
         Dim stranger As New ExtDimension(Nothing, "x", "x")
@@ -73,6 +74,21 @@ Public Class DataModelTests
         Assert.Equal(4, annotation.Children.Count)
         ' any other object goes to the plain child list
         Assert.Equal(-1, annotation.RemoveChild(New ExtView(Nothing, "v", "v", 1)))
+    End Sub
+
+    <Fact>
+    Public Sub CommonModule_FontConversionsAndNumberHelpers()
+        Dim text As String = "2X 45° (REF) 10"
+        Assert.Equal(text, ExtCommonModule.ConvertCharactersFromP22Font(ExtCommonModule.ConvertCharactersForP22Font(text)))
+        Assert.Equal(",±", ExtCommonModule.ConvertCharactersFromP22FontForNetInspect(ChrW(&HE005) & ","))
+        Dim diameter As String = ExtCommonModule.AddDimensionSymbol("10", ExtAttributeSubType_e.Diameter)
+        Assert.True(ExtCommonModule.RemoveDimensionSymbol(diameter, ExtAttributeSubType_e.Diameter))
+        Assert.Equal("10", diameter)
+
+        Assert.Equal("1.3", ExtCommonModule.IncrementStringNumber("1.2"))
+        Assert.Equal("2.9", ExtCommonModule.AdjustStringNumber("3", -0.1))
+        Assert.Equal("3", ExtCommonModule.GetRoundedFractionS(2.99D, 16))
+        Assert.Equal(4, ExtCommonModule.GetFractionalPrecision(16, 0.25))
     End Sub
 
     <Fact>

@@ -126,6 +126,13 @@ Public Class TreeTests
             Assert.Equal(ExtAttributeClassification_e.Minor, gtol.Classification)
             Assert.Equal("CMM", gtol.InspectionMethod)
             Assert.Equal(New String() {"DataChanged ExtGTOL ""GTOL1"" #3 field=Classification", "DataChanged ExtGTOL ""GTOL1"" #3 field=InspectionMethod"}, host.Events())
+
+            ' a value that fails shows its error, and the tree leaves update mode and paints again
+            Using closer As New DialogCloser()
+                host.Control.UpdateSelectedItemField("Classification", "Major")
+                Assert.Single(closer.Closed)
+            End Using
+            Assert.NotEmpty(New Shown(host.Tree).Rows)
         End Using
     End Sub
 
@@ -158,6 +165,14 @@ Public Class TreeTests
             Dim events As String() = host.Events()
             Assert.Contains("ItemDeleted ExtDimension ""D4@Drawing View2"" #6", events)
             Assert.Contains("DataChanged ExtCADDrawing ""Bracket.SLDDRW"" field=STATE", events)
+
+            ' with no focused item the state update fails, and the tree still paints afterwards
+            host.Tree.FocusedNode = Nothing
+            Using closer As New DialogCloser()
+                host.Control.UpdateSelectedItemState(ExtCADObjectState.Unknown)
+                Assert.Single(closer.Closed)
+            End Using
+            Assert.NotEmpty(New Shown(host.Tree).Rows)
         End Using
     End Sub
 
