@@ -77,21 +77,6 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub CommonModule_FontConversionsAndNumberHelpers()
-        Dim text As String = "2X 45° (REF) 10"
-        Assert.Equal(text, ExtCommonModule.ConvertCharactersFromP22Font(ExtCommonModule.ConvertCharactersForP22Font(text)))
-        Assert.Equal(",±", ExtCommonModule.ConvertCharactersFromP22FontForNetInspect(ChrW(&HE005) & ","))
-        Dim diameter As String = ExtCommonModule.AddDimensionSymbol("10", ExtAttributeSubType_e.Diameter)
-        Assert.True(ExtCommonModule.RemoveDimensionSymbol(diameter, ExtAttributeSubType_e.Diameter))
-        Assert.Equal("10", diameter)
-
-        Assert.Equal("1.3", ExtCommonModule.IncrementStringNumber("1.2"))
-        Assert.Equal("2.9", ExtCommonModule.AdjustStringNumber("3", -0.1))
-        Assert.Equal("3", ExtCommonModule.GetRoundedFractionS(2.99D, 16))
-        Assert.Equal(4, ExtCommonModule.GetFractionalPrecision(16, 0.25))
-    End Sub
-
-    <Fact>
     Public Sub D1_EqualsByGuidButNeverForCharacteristics()
         Assert.True(New ExtSheet(Nothing, "A", "S1", 1).Equals(New ExtSheet(Nothing, "B", "S1", 2)))
         Assert.False(New ExtSheet(Nothing, "A", "", 1).Equals(New ExtSheet(Nothing, "A", "", 1)))
@@ -348,6 +333,21 @@ Public Class DataModelTests
         Assert.Equal("9", note.AttributeNumber)
         Assert.Equal("BLUE", note.ValueString)
         Assert.Equal("Note", note.Name)
+    End Sub
+
+    <Fact>
+    Public Sub CommonModule_FontConversionsAndNumberHelpers()
+        Dim text As String = "2X 45° (REF) 10"
+        Assert.Equal(text, ExtCommonModule.ConvertCharactersFromP22Font(ExtCommonModule.ConvertCharactersForP22Font(text)))
+        Assert.Equal(",±", ExtCommonModule.ConvertCharactersFromP22FontForNetInspect(ChrW(&HE005) & ","))
+        Dim diameter As String = ExtCommonModule.AddDimensionSymbol("10", ExtAttributeSubType_e.Diameter)
+        Assert.True(ExtCommonModule.RemoveDimensionSymbol(diameter, ExtAttributeSubType_e.Diameter))
+        Assert.Equal("10", diameter)
+
+        Assert.Equal("1.3", ExtCommonModule.IncrementStringNumber("1.2"))
+        Assert.Equal("2.9", ExtCommonModule.AdjustStringNumber("3", -0.1))
+        Assert.Equal("3", ExtCommonModule.GetRoundedFractionS(2.99D, 16))
+        Assert.Equal(4, ExtCommonModule.GetFractionalPrecision(16, 0.25))
     End Sub
 
 End Class
