@@ -6,7 +6,7 @@ Imports DevExpress.XtraTreeList.Nodes
 Public Class ControlTests
 
     <Fact>
-    Public Sub C12_ToolbarButtonsRaiseTheirEvents()
+    Public Sub ToolbarButtonsRaiseTheirEvents()
         Using host As New HostedControl()
             host.Events()
             For Each button As ToolStripButton In {host.Control.btnCreateNewProject, host.Control.btnBalloonDocument, host.Control.btnExportToExcel, host.Control.btnExportToNetInspect, host.Control.btnRedoExtract, host.Control.btnHelp}
@@ -24,7 +24,7 @@ Public Class ControlTests
     End Sub
 
     <Fact>
-    Public Sub C12_ClearDataEmptiesTreeAndHidesTheGrid()
+    Public Sub ClearDataEmptiesTreeAndHidesTheGrid()
         Using host As New HostedControl()
             host.Control.SelectItem(host.NodeOf(TestDrawing.Annotation(host.Drawing, "GTOL1")).Id)
             Assert.True(host.Control.PropertyGrid.Visible)
@@ -38,7 +38,7 @@ Public Class ControlTests
     End Sub
 
     <Fact>
-    Public Sub C13_ListsFillTheGridAndMenuCombos()
+    Public Sub ListsFillTheGridAndMenuCombos()
         Using host As New HostedControl()
             host.Control.Methods = New String() {"Gauge", "CMM"}
             host.Control.Processes = New String() {"Grinding"}

@@ -4,7 +4,7 @@ Imports DevExpress.XtraTreeList.Columns
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The data model's jobs (D1 to D8), called as a host calls them.
+''' The data model's jobs, called as a host calls them.
 ''' </summary>
 Public Class DataModelTests
 
@@ -19,7 +19,7 @@ Public Class DataModelTests
     End Function
 
     <Fact>
-    Public Sub D1_ConstructorsAndLinksBuildTheTree()
+    Public Sub ConstructorsAndLinksBuildTheTree()
         Dim drawing As New ExtCADDrawing(Nothing, "Part.dwg", "DOC")
         Dim sheet As New ExtSheet(drawing, "Sheet1", "S1", 1)
         Dim view As New ExtView(sheet, "Front", "V1", 1)
@@ -47,7 +47,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D1_AnnotationGroupsBySubGroupAndTakesTheMixedType()
+    Public Sub AnnotationGroupsBySubGroupAndTakesTheMixedType()
         Dim annotation As ExtCADAnnotation = NewAnnotation(Nothing, "A1")
         Dim a As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "a", "a"), 0)
         Dim b As ExtDrariViaCharacteristic = Link(annotation, New ExtGTOL(Nothing, "b", "b"), 1)
@@ -77,7 +77,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D1_EqualsByGuidButNeverForCharacteristics()
+    Public Sub EqualsByGuidButNeverForCharacteristics()
         Assert.True(New ExtSheet(Nothing, "A", "S1", 1).Equals(New ExtSheet(Nothing, "B", "S1", 2)))
         Assert.False(New ExtSheet(Nothing, "A", "", 1).Equals(New ExtSheet(Nothing, "A", "", 1)))
         Dim note As New ExtNote(Nothing, "n", "G")
@@ -86,7 +86,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D2_SortChildrenClockwiseAndCounterclockwise()
+    Public Sub SortChildrenClockwiseAndCounterclockwise()
         Dim drawing As New ExtCADDrawing(Nothing, "d", "D")
         Dim sheet2 As New ExtSheet(drawing, "S2", "S2", 2)
         Dim sheet1 As New ExtSheet(drawing, "S1", "S1", 1)
@@ -103,7 +103,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D3_CopyLinkedInsertedAndDetached()
+    Public Sub CopyLinkedInsertedAndDetached()
         Dim annotation As ExtCADAnnotation = NewAnnotation(Nothing, "A")
         Dim original As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "d", "d"), 0)
         Link(annotation, New ExtDimension(Nothing, "e", "e"), 1)
@@ -119,7 +119,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D3_PreserveIsUpdatedAndBalloonNumber()
+    Public Sub PreserveIsUpdatedAndBalloonNumber()
         Dim original As New ExtNote(Nothing, "n", "1") With {.AttributeNumber = "3", .Comment = "c", .Key = True, .AQL = "1.0", .Classification = ExtAttributeClassification_e.Minor, .PlusTolValueStr = "0.1"}
         Dim updated As New ExtNote(Nothing, "n", "2") With {.ValueString = "new"}
 
@@ -142,7 +142,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D3_StateDrivesSelectedAndTheParent()
+    Public Sub StateDrivesSelectedAndTheParent()
         Dim annotation As ExtCADAnnotation = NewAnnotation(Nothing, "A")
         Dim a As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "a", "a"))
         Dim b As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "b", "b"))
@@ -160,7 +160,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D3_ToleranceSigns()
+    Public Sub ToleranceSigns()
         Dim dimension As New ExtDimension(Nothing, "d", "d")
         dimension.PlusTolValueStr = "0.1"
         dimension.MinusTolValueStr = "0.2"
@@ -175,7 +175,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D4_MergeChildrenAndCopyChildNumbering()
+    Public Sub MergeChildrenAndCopyChildNumbering()
         Dim annotation As ExtCADAnnotation = NewAnnotation(Nothing, "A")
         Dim first As ExtDrariViaCharacteristic = Link(annotation, New ExtDimension(Nothing, "a", "a"))
         first.AttributeNumber = "4.1"
@@ -197,7 +197,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D5_SplitNoteByLinesOrCriteriaAndMerge()
+    Public Sub SplitNoteByLinesOrCriteriaAndMerge()
         Dim note As New ExtNote(Nothing, "Note", "N") With {.AttributeNumber = "5.2", .ValueString = "DEBURR" & vbLf & vbLf & "BREAK EDGES" & vbCrLf & "PAINT"}
 
         Dim byLines As ArrayList = ExtNoteProcessor.SplitNote(note, Nothing)
@@ -215,7 +215,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D6_PropertyCollectionFindsAndSerializes()
+    Public Sub PropertyCollectionFindsAndSerializes()
         Dim properties As New ExtPropertyCollection
         properties.Add(New ExtProperty With {.Name = "Material", .Value = "Steel", .configuration = "", .PropertySource = propertySource_e.DrawingCustom})
         properties.Add(New ExtProperty With {.Name = "Material", .Value = "Brass", .configuration = "Alt", .PropertySource = propertySource_e.ReferencedModelConfigSpecific})
@@ -237,14 +237,14 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D6_DeserializeOfTextThatIsNotXmlGivesNothing()
+    Public Sub DeserializeOfTextThatIsNotXmlGivesNothing()
         Using New DialogCloser()
             Assert.Null(ExtPropertyCollection.DeserializeObject("not xml"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub D7_XmlRoundTripKeepsTheTreeAndItsGroups()
+    Public Sub XmlRoundTripKeepsTheTreeAndItsGroups()
         Dim drawing As ExtCADDrawing = TestDrawing.RoundTrip(TestDrawing.Load())
 
         Dim sheet As ExtSheet = CType(drawing.Sheets(0), ExtSheet)
@@ -265,7 +265,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D7_ResuscitateFilesAReadCharacteristicIntoItsGroup()
+    Public Sub ResuscitateFilesAReadCharacteristicIntoItsGroup()
         Dim drawing As ExtCADDrawing
         Using reader As New IO.StreamReader(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "drawing.xml"))
             drawing = New Xml.Serialization.XmlSerializer(GetType(ExtCADDrawing), DrariViaExample.Program.CharacteristicTypes).Deserialize(reader)
@@ -301,7 +301,7 @@ Public Class DataModelTests
     End Sub
 
     <Fact>
-    Public Sub D8_EachClassServesItsColumns()
+    Public Sub EachClassServesItsColumns()
         Dim drawing As New ExtCADDrawing(Nothing, "Part.dwg", "DOC", "C:\Part.dwg")
         Dim sheet As New ExtSheet(drawing, "Sheet1", "S1", 1)
         Dim view As New ExtView(sheet, "Front", "V1", 3)

@@ -15,7 +15,7 @@ Public Class GridTests
     End Function
 
     <Fact>
-    Public Sub C2_GridShowsTheSelectedCharacteristic()
+    Public Sub GridShowsTheSelectedCharacteristic()
         Using host As New HostedControl()
             Dim gtol As ExtDrariViaCharacteristic = SelectCharacteristic(host, "GTOL1")
             Assert.Equal("3", Editor(host, "rowCharNumber").Text)
@@ -32,7 +32,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub C3_EditsWriteTheCharacteristicAndRaiseTheirEvents()
+    Public Sub EditsWriteTheCharacteristicAndRaiseTheirEvents()
         Using host As New HostedControl()
             Dim characteristic As ExtDrariViaCharacteristic = SelectCharacteristic(host, "D2@Drawing View1")
 
@@ -88,7 +88,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub C4_ClearingSelectedRenumbersAndDeletesTheAnnotation()
+    Public Sub ClearingSelectedRenumbersAndDeletesTheAnnotation()
         Using host As New HostedControl()
             Dim characteristic As ExtDrariViaCharacteristic = SelectCharacteristic(host, "D2@Drawing View1")
             CType(Editor(host, "rowSelected"), CheckBox).Checked = False
@@ -104,7 +104,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub C4_UpdateDataControlsNumbersFromStartWithPrefixesAndSubLevels()
+    Public Sub UpdateDataControlsNumbersFromStartWithPrefixesAndSubLevels()
         Using host As New HostedControl()
             Dim grouped As ArrayList = TestDrawing.Annotation(host.Drawing, "D1@Drawing View1").Children
             For Each characteristic As ExtDrariViaCharacteristic In grouped

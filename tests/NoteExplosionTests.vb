@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job C9: Explode Note, from the context menu through ExtNoteExplosionForm back into the tree.
+''' Explode Note, from the context menu through ExtNoteExplosionForm back into the tree.
 ''' </summary>
 Public Class NoteExplosionTests
 
@@ -13,7 +13,7 @@ Public Class NoteExplosionTests
     End Function
 
     <Fact>
-    Public Sub C9_ExplodeNotePutsTheEditedSubNotesIntoTheTree()
+    Public Sub ExplodeNotePutsTheEditedSubNotesIntoTheTree()
         Using host As New HostedControl()
             Dim annotation As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "Note1")
             OpenExplode(host, Sub(dialog)
@@ -37,7 +37,7 @@ Public Class NoteExplosionTests
     End Sub
 
     <Fact>
-    Public Sub C9_CancelLeavesTheNoteAsItWas()
+    Public Sub CancelLeavesTheNoteAsItWas()
         Using host As New HostedControl()
             Dim annotation As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "Note1")
             Dim note As Object = annotation.Children(0)
@@ -54,7 +54,7 @@ Public Class NoteExplosionTests
     End Sub
 
     <Fact>
-    Public Sub C9_SeveralNotesAreMergedIntoOneDialog()
+    Public Sub SeveralNotesAreMergedIntoOneDialog()
         Dim annotation As New ExtCADAnnotation(Nothing, "Notes", "A", ExtAttributeType_e.Note)
         For Each text As String In {"FIRST", "SECOND"}
             Dim note As New ExtNote(Nothing, "Notes", text) With {.ValueString = text, .AttributeNumber = "7." & annotation.Children.Count + 1}
@@ -72,7 +72,7 @@ Public Class NoteExplosionTests
     End Sub
 
     <Fact>
-    Public Sub C9_DeleteDownToOneRowGivesOneNoteWithTheBareNumber()
+    Public Sub DeleteDownToOneRowGivesOneNoteWithTheBareNumber()
         Dim note As New ExtNote(Nothing, "Note", "N") With {.ValueString = "A" & vbLf & "B" & vbLf & "C", .AttributeNumber = "3"}
         Using dialog As New ExtNoteExplosionForm(note, "")
             dialog.Show()
@@ -89,7 +89,7 @@ Public Class NoteExplosionTests
     End Sub
 
     <Fact>
-    Public Sub C9_AnUnsavedEditAsksToBeSaved()
+    Public Sub AnUnsavedEditAsksToBeSaved()
         Dim note As New ExtNote(Nothing, "Note", "N") With {.ValueString = "A" & vbLf & "B", .AttributeNumber = "3"}
         Using dialog As New ExtNoteExplosionForm(note, "")
             dialog.Show()
@@ -113,7 +113,7 @@ Public Class NoteExplosionTests
     End Sub
 
     <Fact>
-    Public Sub C9_CutCopyPasteAndSymbols()
+    Public Sub CutCopyPasteAndSymbols()
         Dim note As New ExtNote(Nothing, "Note", "N") With {.ValueString = "HOLE", .AttributeNumber = "3"}
         Using dialog As New ExtNoteExplosionForm(note, "")
             dialog.Show()

@@ -40,7 +40,7 @@ Public Class TreeTests
     End Class
 
     <Fact>
-    Public Sub C1_TreeShowsTheDrawingNumberedWithImagesColoursAndFonts()
+    Public Sub TreeShowsTheDrawingNumberedWithImagesColoursAndFonts()
         Using host As New HostedControl()
             Dim shown As New Shown(host.Tree)
             Assert.Equal(New String() {"Bracket.SLDDRW", "Sheet1", "Drawing View1", "D1@Drawing View1", "1.1|25.40", "1.2|25.40", "D2@Drawing View1", "2|2X R3.00", "GTOL1", "3|n–0.05—A", "Drawing View2", "Note1", "4|1. DEBURR ALL EDGES" & vbLf & "2. BREAK SHARP CORNERS 0.5 MAX" & vbLf & "3. FINISH: ANODIZE BLACK", "D3@Drawing View2", "40.00", "D4@Drawing View2", "5|15.00"}, shown.Rows.ToArray())
@@ -69,7 +69,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C2_ClickOrSelectItemShowsTheCharacteristicInTheGrid()
+    Public Sub ClickOrSelectItemShowsTheCharacteristicInTheGrid()
         Using host As New HostedControl()
             Dim lone As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "D2@Drawing View1")
             host.Events()
@@ -97,7 +97,7 @@ Public Class TreeTests
     End Function
 
     <Fact>
-    Public Sub C5_ContextMenuAppliesToTheItemOrEveryCharacteristicBelow()
+    Public Sub ContextMenuAppliesToTheItemOrEveryCharacteristicBelow()
         Using host As New HostedControl()
             Click(host.Tree, host.NodeOf(host.Drawing.Sheets(0)), MouseButtons.Right)
             Assert.True(host.Control.contextMenuItemKey.Available)
@@ -137,7 +137,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C6_AcceptChangeSelectsTheNewItemAndAcceptAllRemovesTheMissing()
+    Public Sub AcceptChangeSelectsTheNewItemAndAcceptAllRemovesTheMissing()
         Using host As New HostedControl()
             Dim detected As ExtDrariViaCharacteristic = TestDrawing.Annotation(host.Drawing, "D3@Drawing View2").Children(0)
             Dim missingAnnotation As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "D4@Drawing View2")
@@ -177,7 +177,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C7_QuantitySplitMakesACharacteristicForEachInstance()
+    Public Sub QuantitySplitMakesACharacteristicForEachInstance()
         Using host As New HostedControl()
             Dim annotation As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "D2@Drawing View1")
             Dim characteristic As Object = annotation.Children(0)
@@ -193,7 +193,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C8_QuantityMergeJoinsTheCharacteristicsOfOneGroup()
+    Public Sub QuantityMergeJoinsTheCharacteristicsOfOneGroup()
         Using host As New HostedControl()
             Dim annotation As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "D1@Drawing View1")
             Click(host.Tree, host.NodeOf(annotation), MouseButtons.Right)
@@ -216,7 +216,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C10_MoveItemAndDragDropReorderTheDataAndRenumber()
+    Public Sub MoveItemAndDragDropReorderTheDataAndRenumber()
         Using host As New HostedControl()
             Dim view As ExtView = CType(host.Drawing.Sheets(0), ExtSheet).Views(0)
             Dim d1 As Object = view.Children(0), d2 As Object = view.Children(1), gtol As Object = view.Children(2)
@@ -256,7 +256,7 @@ Public Class TreeTests
     End Function
 
     <Fact>
-    Public Sub C10_AMoveElsewhereKeepsAnAnnotationsGroupOfThree()
+    Public Sub AMoveElsewhereKeepsAnAnnotationsGroupOfThree()
         Using host As New HostedControl()
             Dim view As ExtView = CType(host.Drawing.Sheets(0), ExtSheet).Views(0)
             Dim d2 As ExtCADAnnotation = view.Children(1)
@@ -274,7 +274,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C10_SubNotesOfAnExplodedNoteTakeTheTreesOrder()
+    Public Sub SubNotesOfAnExplodedNoteTakeTheTreesOrder()
         Using host As New HostedControl()
             Dim note As ExtCADAnnotation = TestDrawing.Annotation(host.Drawing, "Note1")
             host.Control.CreateSubItems(note, ExtNoteProcessor.SplitNote(CType(note.Children(0), ExtNote), ""))
@@ -296,7 +296,7 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub C11_CellEditWritesThroughTheRecord()
+    Public Sub CellEditWritesThroughTheRecord()
         Using host As New HostedControl()
             Dim characteristic As ExtDrariViaCharacteristic = TestDrawing.Annotation(host.Drawing, "D2@Drawing View1").Children(0)
             Dim valueX As Integer = host.Tree.ClientSize.Width - 40
