@@ -99,8 +99,7 @@
             Loop
             group = mGroupedChildren.Item(characteristic.SubGroup)
             ' ArrayList.Add returns the new position, which becomes SubGroupIndex.
-            Dim Subgroupindex As Integer = group.Add(characteristic)
-            characteristic.SubGroupIndex = Subgroupindex
+            characteristic.SubGroupIndex = group.Add(characteristic)
             ' make the callout the mixed feature type
             If Me.Type = ExtAttributeType_e.Unassigned Then
                 Me.Type = characteristic.AttributeType
@@ -202,8 +201,7 @@
 
     Public Overrides Sub VirtualTreeGetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeGetCellValueInfo)
         MyBase.VirtualTreeGetCellValue(info)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case TYPE_Field
                 info.CellData = mType
         End Select
@@ -211,8 +209,7 @@
 
     Public Overrides Sub VirtualTreeSetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeSetCellValueInfo)
         MyBase.VirtualTreeSetCellValue(info)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case TYPE_Field
                 ' The cell text must convert to an integer; CInt throws on anything else.
                 mType = CInt(info.NewCellData.ToString)
@@ -260,8 +257,7 @@
         ' set the occurrence number, number of occurrences and the numberloc to 0
         Dim characteristic As ExtDrariViaCharacteristic = CType(characteristics.Item(0), ExtDrariViaCharacteristic)
         ' Only the leading number element is kept, which drops any occurrence part.
-        Dim oldNumberLoc() As Integer = ExtCommonModule.ParseNumberFromString2(characteristic.AttributeNumber)
-        characteristic.AttributeNumber = oldNumberLoc(0).ToString
+        characteristic.AttributeNumber = ExtCommonModule.ParseNumberPartsFromString(characteristic.AttributeNumber)(0).ToString
         characteristic.AttributeOccurrences = numChildren
         characteristic.SubGroupIndex = 0
     End Sub
@@ -280,7 +276,7 @@
         ' occurrences and copy the last occurrence
         Dim occurrenceIndex As Integer = 1
         Dim currentCharacteristic As ExtDrariViaCharacteristic = characteristic
-        Dim oldNumber() As Integer = ExtCommonModule.ParseNumberFromString2(currentCharacteristic.AttributeNumber)
+        Dim oldNumber() As Integer = ExtCommonModule.ParseNumberPartsFromString(currentCharacteristic.AttributeNumber)
         currentCharacteristic.AttributeOccurrences = 1
         Dim groupMembers As ArrayList = GetGroupedChildrenWithID(currentCharacteristic.SubGroup)
         ' occurrences are stored as added characteristics at the end of the array
@@ -289,7 +285,7 @@
         End If
         ' find the last occurrence of this characteristic
         Dim lastCharacteristic As ExtDrariViaCharacteristic = groupMembers.Item(groupMembers.Count - 1)
-        oldNumber = ExtCommonModule.ParseNumberFromString2(lastCharacteristic.AttributeNumber)
+        oldNumber = ExtCommonModule.ParseNumberPartsFromString(lastCharacteristic.AttributeNumber)
         ' The last element is the occurrence count so far, and the rest, kept by the ReDim
         ' below, is the prefix. If the last member parses to {4, 2}, two copies are numbered
         ' 4.3 and 4.4.

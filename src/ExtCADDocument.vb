@@ -123,8 +123,7 @@ Public Class ExtCADDocument
 
     Public Overrides Sub VirtualTreeGetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeGetCellValueInfo)
         MyBase.VirtualTreeGetCellValue(info)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case PATH_Field
                 info.CellData = mPath
         End Select
@@ -132,8 +131,7 @@ Public Class ExtCADDocument
 
     Public Overrides Sub VirtualTreeSetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeSetCellValueInfo)
         MyBase.VirtualTreeSetCellValue(info)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case PATH_Field
                 ' NewCellData must not be Nothing, since ToString is called on it.
                 mPath = info.NewCellData.ToString

@@ -63,8 +63,7 @@ Public Class ExtCADObject
     ''' columns after calling this.
     ''' </summary>
     Public Overridable Sub VirtualTreeGetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeGetCellValueInfo) Implements DevExpress.XtraTreeList.TreeList.IVirtualTreeListData.VirtualTreeGetCellValue
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case GUID_Field
                 info.CellData = mGUID
             Case Name_Field
@@ -73,8 +72,7 @@ Public Class ExtCADObject
     End Sub
 
     Public Overridable Sub VirtualTreeSetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeSetCellValueInfo) Implements DevExpress.XtraTreeList.TreeList.IVirtualTreeListData.VirtualTreeSetCellValue
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case GUID_Field
                 mGUID = info.NewCellData.ToString
             Case Name_Field
@@ -222,7 +220,7 @@ Public Class ExtCADObject
     Public Shared Sub SortChildren(ByRef parent As ExtCADObject, ByRef sorter As ExtCADObjectSorter)
         If parent IsNot Nothing AndAlso sorter IsNot Nothing Then
             ' only sort those cadobjects with children
-            Dim children As ArrayList = CType(parent.Children, ArrayList)
+            Dim children As ArrayList = parent.Children
             If children IsNot Nothing AndAlso children.Count > 0 Then
                 children.Sort(sorter)
                 ' need to sort the children

@@ -131,9 +131,9 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
         Dim sbuf As String
         Dim RetVal As Integer
-        Dim iLenStr As Integer
-        Dim sInput As Char
-        Dim unicode As Integer
+        Dim charIndex As Integer
+        Dim bufferChar As Char
+        Dim charCode As Integer
         GetUNCPath = ""
         Dim bBuild As StringBuilder
 
@@ -159,14 +159,14 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
                         ' Success
                         sbuf = sbuf.Trim
                         ' Convert chars to string
-                        For iLenStr = 0 To sbuf.Length - 1
-                            sInput = sbuf(iLenStr)
+                        For charIndex = 0 To sbuf.Length - 1
+                            bufferChar = sbuf(charIndex)
                             ' Converts chars to ascii
-                            unicode = Asc(sInput)
+                            charCode = Asc(bufferChar)
                             ' Asc of the null terminator is 0, so copying stops there and the rest
                             ' of the buffer is ignored.
-                            If unicode > 0 Then
-                                bBuild.Append(sInput)
+                            If charCode > 0 Then
+                                bBuild.Append(bufferChar)
                             Else
                                 Exit For
                             End If
@@ -331,14 +331,14 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
         Dim occurrences As Double = 1
         Try
-            Dim dtr As MatchCollection = RegExAttributeOccurrences.Matches(text)
+            Dim occurrenceMatches As MatchCollection = RegExAttributeOccurrences.Matches(text)
 
-            If dtr.Count > 0 Then
-                occurrences = GetNumericPart(dtr(0).ToString, True)
+            If occurrenceMatches.Count > 0 Then
+                occurrences = GetNumericPart(occurrenceMatches(0).ToString, True)
 
                 'Remove occurrences from TEXT
-                For itr As Integer = dtr.Count - 1 To 0 Step -1
-                    text = text.Remove(dtr(itr).Index, dtr(itr).Length)
+                For itr As Integer = occurrenceMatches.Count - 1 To 0 Step -1
+                    text = text.Remove(occurrenceMatches(itr).Index, occurrenceMatches(itr).Length)
                 Next
                 text = text.Trim()
             End If
@@ -396,58 +396,58 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
     'Effects: Converts a single P22 character to an ArialMT Unicode Character that should render properly in NetInspect
     Private Function ConvertP22Char2Arial(ByVal strP22Chr As String) As String
-        Dim utf8Chr As String = strP22Chr
+        Dim arialChr As String = strP22Chr
 
         Select Case AscW(strP22Chr)
 
             Case &H77 'Diameter
-                utf8Chr = ChrW(&HD8)
+                arialChr = ChrW(&HD8)
             Case &H2C 'Plus/Minus
-                utf8Chr = ChrW(&HB1)
+                arialChr = ChrW(&HB1)
             Case &H2F 'Degree
-                utf8Chr = ChrW(&HB0)
+                arialChr = ChrW(&HB0)
             Case &H7B, &H2013
-                utf8Chr = "("
+                arialChr = "("
             Case &H7D, &H2014
-                utf8Chr = ")"
+                arialChr = ")"
             Case &HE000
-                utf8Chr = ChrW(&H2F)
+                arialChr = ChrW(&H2F)
             Case &HE002
-                utf8Chr = "&quot;"
+                arialChr = "&quot;"
             Case &HE003
-                utf8Chr = "!"
+                arialChr = "!"
             Case &HE004
-                utf8Chr = ChrW(&H24)
+                arialChr = ChrW(&H24)
             Case &HE005
-                utf8Chr = ChrW(&H2C)
+                arialChr = ChrW(&H2C)
             Case &HE006
-                utf8Chr = "&lt;"
+                arialChr = "&lt;"
             Case &HE007
-                utf8Chr = "&gt;"
+                arialChr = "&gt;"
             Case &HE008
-                utf8Chr = ChrW(&H23)
+                arialChr = ChrW(&H23)
             Case &HE009
-                utf8Chr = "&amp;"
+                arialChr = "&amp;"
 
             Case &HE00A
-                utf8Chr = ChrW(&H25)
+                arialChr = ChrW(&H25)
             Case &HE00B
-                utf8Chr = ChrW(&H40)
+                arialChr = ChrW(&H40)
             Case &HE00C
-                utf8Chr = "?"
+                arialChr = "?"
             Case &HE00D
-                utf8Chr = ":"
+                arialChr = ":"
             Case &HE00E
-                utf8Chr = ";"
+                arialChr = ";"
             Case &HE00F
-                utf8Chr = "*"
+                arialChr = "*"
             Case &HE010
-                utf8Chr = "="
+                arialChr = "="
             Case &HE011
-                utf8Chr = "\"
+                arialChr = "\"
         End Select
 
-        Return utf8Chr
+        Return arialChr
     End Function
 
 
@@ -557,7 +557,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     ''' <summary>
     ''' Removes the symbol only where it stands directly before dimPlaceHolder, at every such place.
     ''' </summary>
-    Public Function RemoveDimensionSymbol2(ByVal value As String, ByVal subType As ExtAttributeSubType_e, ByVal dimPlaceHolder As String) As String
+    Public Function RemoveDimensionSymbolBeforePlaceHolder(ByVal value As String, ByVal subType As ExtAttributeSubType_e, ByVal dimPlaceHolder As String) As String
         Dim modified As String = value
         If Not String.IsNullOrEmpty(value) Then
             Select Case subType
@@ -818,7 +818,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     End Function
 
     ' This works on more than the single decimal place i.e. 1.1.1
-    Public Function ParseNumberFromString2(ByVal charNoString As String) As Integer()
+    Public Function ParseNumberPartsFromString(ByVal charNoString As String) As Integer()
         Dim retVal() As Integer = Nothing
         Dim intVal As Integer
         Dim strParts() As String
@@ -845,13 +845,13 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     ''' Only the last part changes, by adjustmentAmount times 10, e.g. "1.2.3" with 0.1 gives
     ''' "1.2.4". Unparsable input throws.
     ''' </summary>
-    Public Function AdjustStringNumber2(ByVal charNoString As String, ByVal adjustmentAmount As Double) As String
+    Public Function AdjustLastNumberPart(ByVal charNoString As String, ByVal adjustmentAmount As Double) As String
         Dim numberParts() As Integer
         Dim sBuild As StringBuilder = New StringBuilder
         Dim index As Integer
         Dim val As Integer = 0
 
-        numberParts = ParseNumberFromString2(charNoString)
+        numberParts = ParseNumberPartsFromString(charNoString)
 
 
         If numberParts IsNot Nothing AndAlso numberParts.Length > 0 Then
@@ -907,7 +907,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     End Function
 
     ''' <summary>
-    ''' Inverse of ParseNumberFromString2: {1,2,3} gives "1.2.3", and Nothing or an empty array
+    ''' Inverse of ParseNumberPartsFromString: {1,2,3} gives "1.2.3", and Nothing or an empty array
     ''' gives "".
     ''' </summary>
     Public Function GenerateCharNumberString(ByRef numberParts() As Integer) As String
@@ -928,7 +928,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     '       1.1.1 -> 1.1.1.1
     Public Function AddCharNumberSubLevel(ByRef charNumber As String, Optional ByVal newSubLevelDefaultValue As Integer = 1) As String
         Dim ret As String = charNumber
-        Dim numberParts() As Integer = ParseNumberFromString2(charNumber)
+        Dim numberParts() As Integer = ParseNumberPartsFromString(charNumber)
         If numberParts IsNot Nothing AndAlso numberParts.Length > 0 Then
             ReDim Preserve numberParts(0 To numberParts.Length)
             For i As Integer = numberParts.Length - 1 To 2 Step -1
@@ -1034,7 +1034,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     ''' "".
     ''' </summary>
     Public Function GetNumericPartAsString(ByVal text As String, Optional ByVal processIntegersOnly As Boolean = True) As String
-        Dim numbsb As New StringBuilder
+        Dim numberBuilder As New StringBuilder
 
         Dim reachedFirstNumber As Boolean = False
 
@@ -1042,20 +1042,20 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
             Dim localizedDecimalPointChar As String = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
             Dim groupSep As String = CultureInfo.CurrentCulture.NumberFormat.NumberGroupSeparator
 
-            Dim tmpNameTrimmed As String = text.Trim
+            Dim trimmedText As String = text.Trim
 
-            For i As Integer = 0 To tmpNameTrimmed.Length - 1
-                If (Char.IsWhiteSpace(tmpNameTrimmed(i))) Then
+            For i As Integer = 0 To trimmedText.Length - 1
+                If (Char.IsWhiteSpace(trimmedText(i))) Then
                     Continue For
                 End If
 
-                If (Not Char.IsDigit(tmpNameTrimmed(i))) Then
+                If (Not Char.IsDigit(trimmedText(i))) Then
                     ' Char is compared with the culture strings here, so a separator longer than
                     ' one character never matches.
-                    If (Not reachedFirstNumber AndAlso tmpNameTrimmed(i) = "-") Then
+                    If (Not reachedFirstNumber AndAlso trimmedText(i) = "-") Then
                         'working towards first number
-                    ElseIf (reachedFirstNumber AndAlso tmpNameTrimmed(i) = groupSep) Then
-                    ElseIf (Not processIntegersOnly AndAlso tmpNameTrimmed(i) = localizedDecimalPointChar) Then
+                    ElseIf (reachedFirstNumber AndAlso trimmedText(i) = groupSep) Then
+                    ElseIf (Not processIntegersOnly AndAlso trimmedText(i) = localizedDecimalPointChar) Then
                     Else
                         If reachedFirstNumber Then
                             Exit For
@@ -1066,13 +1066,13 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
 
                 End If
 
-                numbsb.Append(tmpNameTrimmed(i))
+                numberBuilder.Append(trimmedText(i))
                 reachedFirstNumber = True
             Next
         End If
 
         If (reachedFirstNumber) Then
-            Return numbsb.ToString()
+            Return numberBuilder.ToString()
         Else
             Return ""
         End If
@@ -1248,7 +1248,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         'nearest power of 2 is to just multiply 
         'and divide by the number as you 
         'might have guessed
-        Dim remainder As Short = Convert.ToInt16(Math.Truncate(d)) 'get the integer part of our value.
+        Dim wholePart As Short = Convert.ToInt16(Math.Truncate(d)) 'get the integer part of our value.
         Dim num As Integer = Convert.ToInt32(GetNumerator(d, Maxd))
         Dim cd As Integer = GetGCF(num, Maxd)
         Dim numerator As Integer
@@ -1260,16 +1260,16 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         ' cd divides num exactly, so assigning the division result to an Integer loses nothing.
         numerator = num / cd
         If (numerator = 0) Then
-            Return remainder.ToString
-        ElseIf numerator < 0 AndAlso remainder < 0 Then
+            Return wholePart.ToString
+        ElseIf numerator < 0 AndAlso wholePart < 0 Then
             numerator = Math.Abs(numerator)
         End If
         denominator = Maxd / cd
         ' A fraction that rounds up to a whole unit carries into the whole part: 2.99 with 16
         ' gives "3".
-        If Math.Abs(numerator) = denominator Then Return (remainder + Math.Sign(num)).ToString
-        If remainder <> 0 Then
-            Return remainder.ToString & " " & numerator.ToString & "/" & denominator.ToString
+        If Math.Abs(numerator) = denominator Then Return (wholePart + Math.Sign(num)).ToString
+        If wholePart <> 0 Then
+            Return wholePart.ToString & " " & numerator.ToString & "/" & denominator.ToString
         Else
             Return (numerator).ToString & "/" & (denominator).ToString
         End If
@@ -1284,7 +1284,7 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         'nearest power of 2 is to just multiply 
         'and divide by the number as you 
         'might have guessed
-        Dim remainder As Short = Math.Truncate(d) 'get the integer part of our value.
+        Dim wholePart As Short = Math.Truncate(d) 'get the integer part of our value.
         Dim num As Double = Convert.ToDouble(GetNumerator(d, Maxd))
         Dim cd As Integer = GetGCF(num, Maxd)
         Dim denominator As Double
@@ -1294,10 +1294,10 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
         End If
         num = CInt(num / cd)
         If num = 0 Then
-            Return remainder
+            Return wholePart
         End If
         denominator = CInt(Maxd / cd)
-        Return remainder + (num / denominator)
+        Return wholePart + (num / denominator)
     End Function
     ''' <summary>
     ''' Accepts inch values ending in a double quote, optionally preceded by feet. Examples: "2'3
@@ -1333,8 +1333,8 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
                 ' Splitting on every space means the inch part must start right after the feet
                 ' mark. A space after the apostrophe yields an empty first part, and the parse
                 ' fails.
-                Dim newFrac As Integer = frac.IndexOf(" ")
-                If (newFrac <> -1) Then
+                Dim spaceIdx As Integer = frac.IndexOf(" ")
+                If (spaceIdx <> -1) Then
                     Dim strParts() As String = frac.Split(New Char() {" "c})
                     strTemp = strParts(0).Trim
                     Dim leadingValue As Double
@@ -1393,13 +1393,10 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     'Returns: The Radial coordinate of a polar coordinate representing the distance from the arc center and the attribute
     'Requires: X and Y View are the arc center coordinates 
     Public Function GetPolarCoordinateRForDimension(ByVal Xview As Double, ByVal Yview As Double, ByVal Xattribute As Double, ByVal Yattribute As Double) As Double
-        Dim r As Double
         Dim xdiff As Double = Xview - Xattribute
         Dim ydiff As Double = Yview - Yattribute
 
-        r = Math.Round(Math.Sqrt(Math.Pow(xdiff, 2) + Math.Pow(ydiff, 2)), 5)
-
-        Return r
+        Return Math.Round(Math.Sqrt(Math.Pow(xdiff, 2) + Math.Pow(ydiff, 2)), 5)
     End Function
     'GetPolarCoordinateTheta
     'Returns: The angular coordinate of a polar coordinate representing the distance from the arc center and the attribute
@@ -1468,16 +1465,12 @@ Private Function EnableEUDC(ByVal enable As Boolean) As Boolean
     ''' the registry. Returns True whenever no exception occurs.
     ''' </summary>
     Private Function UpdateRegistryKey(ByRef parentKey As RegistryKey, ByVal subKeyName As String, ByVal subKeyValue As String) As Boolean
-        Dim updated As Boolean = False
-
-        Dim cpKey As String = CType(parentKey.GetValue(subKeyName), String)
-        If (String.IsNullOrEmpty(cpKey) OrElse Not subKeyValue.Equals(cpKey)) Then
+        Dim currentValue As String = CType(parentKey.GetValue(subKeyName), String)
+        If (String.IsNullOrEmpty(currentValue) OrElse Not subKeyValue.Equals(currentValue)) Then
             parentKey.SetValue(subKeyName, subKeyValue)
         End If
 
-        updated = True
-
-        Return updated
+        Return True
     End Function
 
     ''' <summary>

@@ -39,7 +39,7 @@ Public Class ExtNoteProcessor
             pieces = System.Text.RegularExpressions.Regex.Split(note.ValueString, splitCriteria)
         End If
 
-        Dim baseNumber As Integer = ExtCommonModule.ParseNumberFromString2(note.AttributeNumber)(0)
+        Dim baseNumber As Integer = ExtCommonModule.ParseNumberPartsFromString(note.AttributeNumber)(0)
         Dim index As Integer = 0
         For Each piece As String In pieces
             AddChildToNote(subNotes, note, piece, baseNumber, index)
@@ -56,7 +56,7 @@ Public Class ExtNoteProcessor
 
         If Not subNotes Is Nothing AndAlso subNotes.Count > 0 Then
             ReturnNote = CType(ExtDrariViaCharacteristic.Copy(subNotes.Item(0), False, False), ExtNote)
-            Dim displayparam() As Integer = ExtCommonModule.ParseNumberFromString2(ReturnNote.AttributeNumber)
+            Dim numberParts() As Integer = ExtCommonModule.ParseNumberPartsFromString(ReturnNote.AttributeNumber)
             Dim newText As New System.Text.StringBuilder(ReturnNote.ValueString)
 
 
@@ -68,7 +68,7 @@ Public Class ExtNoteProcessor
 
             ReturnNote.ValueString = newText.ToString()
             ' Keeps only the first number parsed from the first note's AttributeNumber.
-            ReturnNote.AttributeNumber = displayparam(0).ToString()
+            ReturnNote.AttributeNumber = numberParts(0).ToString()
         End If
 
         Return ReturnNote

@@ -245,15 +245,15 @@ Partial Public Class ExtDrariViaCharacteristic
     End Property
 
     ''' <summary>
-    ''' SubGroupIndex is backed by mSubItemCnt. Preserve copies it separately from SubGroup.
+    ''' SubGroupIndex is backed by mSubGroupIndex. Preserve copies it separately from SubGroup.
     ''' </summary>
-    Private mSubItemCnt As Integer = 0
+    Private mSubGroupIndex As Integer = 0
     Public Property SubGroupIndex() As Integer
         Get
-            Return mSubItemCnt
+            Return mSubGroupIndex
         End Get
         Set(ByVal value As Integer)
-            mSubItemCnt = value
+            mSubGroupIndex = value
         End Set
     End Property
 
@@ -719,10 +719,7 @@ Partial Public Class ExtDrariViaCharacteristic
     ''' or other fields do not count as an update. newObj must not be Nothing.
     ''' </summary>
     Public Function IsUpdated(ByRef newObj As ExtDrariViaCharacteristic) As Boolean
-        Dim ret As Boolean = False
-
-        ret = Not newObj.ValueString.Equals(ValueString)
-        Return ret
+        Return Not newObj.ValueString.Equals(ValueString)
     End Function
 
     ''' <summary>
@@ -731,8 +728,7 @@ Partial Public Class ExtDrariViaCharacteristic
     ''' above.
     ''' </summary>
     Public Overrides Sub VirtualTreeGetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeGetCellValueInfo)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case DrariVia.ExtDrariViaCharacteristic.CharNo_Field
                 info.CellData = Me.AttributeNumber
             Case DrariVia.ExtDrariViaCharacteristic.ValueString_Field
@@ -746,8 +742,7 @@ Partial Public Class ExtDrariViaCharacteristic
     ''' prefix or suffix.
     ''' </summary>
     Public Overrides Sub VirtualTreeSetCellValue(ByVal info As DevExpress.XtraTreeList.VirtualTreeSetCellValueInfo)
-        Dim columnName As String = info.Column.Name
-        Select Case columnName
+        Select Case info.Column.Name
             Case DrariVia.ExtDrariViaCharacteristic.CharNo_Field
                 AttributeNumber = info.NewCellData
             Case DrariVia.ExtDrariViaCharacteristic.ValueString_Field
