@@ -247,27 +247,27 @@ Friend Class ExtNoteExplosionForm
     End Sub
 
     Private Function userWantstoProceed() As DialogResult
-        Dim intAnswer As DialogResult
-        intAnswer = Windows.Forms.DialogResult.OK
+        Dim answer As DialogResult
+        answer = Windows.Forms.DialogResult.OK
         If mDirtyBit Then
             ' OkCancel (1) Or AbortRetryIgnore (2) gives 3, the YesNoCancel style, so the box
             ' shows Yes, No and Cancel. Yes saves the current note and No drops the edit; both
             ' become OK. Cancel is returned unchanged, and every caller treats anything other than
             ' OK as "stay put".
-            intAnswer = MsgBox(AppStrings.msgDoYouWantToSave, _
+            answer = MsgBox(AppStrings.msgDoYouWantToSave, _
                                MsgBoxStyle.OkCancel Or _
                                MsgBoxStyle.AbortRetryIgnore Or _
                                MsgBoxStyle.Question, "DrariVia")
-            If intAnswer = Windows.Forms.DialogResult.Yes Then
-                intAnswer = Windows.Forms.DialogResult.OK
+            If answer = Windows.Forms.DialogResult.Yes Then
+                answer = Windows.Forms.DialogResult.OK
                 'save:
                 saveExplodedNote()
-            ElseIf intAnswer = Windows.Forms.DialogResult.No Then
-                intAnswer = Windows.Forms.DialogResult.OK
+            ElseIf answer = Windows.Forms.DialogResult.No Then
+                answer = Windows.Forms.DialogResult.OK
                 mDirtyBit = False
             End If
         End If
-        Return intAnswer
+        Return answer
     End Function
 
     Private Sub saveExplodedNote()
@@ -356,8 +356,7 @@ Friend Class ExtNoteExplosionForm
     End Sub
 
     Private Sub btnAddNote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddNote.Click
-        Dim answer As DialogResult = userWantstoProceed()
-        If answer = Windows.Forms.DialogResult.OK Then
+        If userWantstoProceed() = Windows.Forms.DialogResult.OK Then
             Dim cr() As Object
             ' Adding a row can raise SelectionChanged before the new cell holds its value. Events
             ' are suppressed until the row is in place. Setting CurrentCell afterwards then loads
@@ -388,12 +387,12 @@ Friend Class ExtNoteExplosionForm
             ' here. Otherwise RowValidating would prompt to save into a removed row.
             mDirtyBit = False
             mIgnoreEvents = True
-            Dim l As Integer = DataGridView1.SelectedRows(0).Index
-            DataGridView1.Rows.RemoveAt(l)
+            Dim rowIndex As Integer = DataGridView1.SelectedRows(0).Index
+            DataGridView1.Rows.RemoveAt(rowIndex)
             mIgnoreEvents = False
             If DataGridView1.RowCount > 0 Then
-                If l > 0 Then
-                    DataGridView1.CurrentCell = DataGridView1.Rows(l - 1).Cells(0)
+                If rowIndex > 0 Then
+                    DataGridView1.CurrentCell = DataGridView1.Rows(rowIndex - 1).Cells(0)
                 Else
                     DataGridView1.CurrentCell = DataGridView1.Rows(0).Cells(0)
                     ' RemoveAt already moved the selection while events were ignored, so setting
@@ -410,19 +409,18 @@ Friend Class ExtNoteExplosionForm
 
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         If DataGridView1.SelectedRows.Count = 1 Then
-            Dim l As Integer = DataGridView1.SelectedRows(0).Index
+            Dim rowIndex As Integer = DataGridView1.SelectedRows(0).Index
 
-            Dim answer As DialogResult = userWantstoProceed()
-            If answer = Windows.Forms.DialogResult.OK Then
+            If userWantstoProceed() = Windows.Forms.DialogResult.OK Then
                 Dim cr() As Object
                 mIgnoreEvents = True
                 ReDim cr(0)
                 cr(0) = New ExplodedNote(AppStrings.msgNewNote)
-                ' Rows.Insert at index l puts the new note before the selected row. The new note
-                ' takes index l, and the old row shifts to l + 1.
-                DataGridView1.Rows.Insert(l, cr)
+                ' Rows.Insert at index rowIndex puts the new note before the selected row. The new note
+                ' takes index rowIndex, and the old row shifts to rowIndex + 1.
+                DataGridView1.Rows.Insert(rowIndex, cr)
                 mIgnoreEvents = False
-                DataGridView1.CurrentCell = DataGridView1.Rows(l).Cells(0)
+                DataGridView1.CurrentCell = DataGridView1.Rows(rowIndex).Cells(0)
                 If DataGridView1.RowCount > 1 Then
                     btnDeleteNote.Enabled = True
                 End If
@@ -480,8 +478,7 @@ Friend Class ExtNoteExplosionForm
         Handles toolStripMenuItemPaste.Click
 
         'get chracrets from clipboard:
-        Dim tx As String = ExtCommonModule.ConvertCharactersForP22Font(Clipboard.GetText(), True)
-        pasteText(tx)
+        pasteText(ExtCommonModule.ConvertCharactersForP22Font(Clipboard.GetText(), True))
     End Sub
 
     Private Sub toolStripMenuPasteP22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStripMenuPasteP22.Click
@@ -686,7 +683,7 @@ Friend Class ExtNoteExplosionForm
 
         mSubNotes = New ArrayList
 
-        Dim intNumber() As Integer = ParseNumberFromString2(mCADNote.AttributeNumber)
+        Dim intNumber() As Integer = ParseNumberPartsFromString(mCADNote.AttributeNumber)
         Dim intCounter As Integer = 1
         If DataGridView1.RowCount > 1 Then
             Dim r As DataGridViewRow

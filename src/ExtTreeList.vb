@@ -84,10 +84,10 @@ Public Class MyTreeListViewInfo
           ByVal viewInfoList As ArrayList)
         MyBase.CalcRowCellsInfo(ri, viewInfoList)
 
-        Dim node As ExtCADObject = CType(TreeList.GetDataRecordByNode(ri.Node), ExtCADObject)
+        Dim record As ExtCADObject = CType(TreeList.GetDataRecordByNode(ri.Node), ExtCADObject)
 
         ' Characteristic rows keep their normal cells and grid lines.
-        If TypeOf node Is ExtDrariViaCharacteristic Then
+        If TypeOf record Is ExtDrariViaCharacteristic Then
             Return
         End If
 

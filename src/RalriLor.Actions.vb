@@ -198,8 +198,8 @@ Partial Public Class RalriLor
         ' ignored.
         If mInitialized Then
             If Not e.Node Is Nothing Then
-                Dim theNode As ExtCADObject = SelectItem(e.Node.Id)
-                RaiseEvent ItemSelected(Me, theNode, e.Node.Id)
+                Dim selectedRecord As ExtCADObject = SelectItem(e.Node.Id)
+                RaiseEvent ItemSelected(Me, selectedRecord, e.Node.Id)
             End If
             mInitialized = True
         End If
@@ -310,11 +310,11 @@ Partial Public Class RalriLor
                     ' or the grouping is Nothing, CanDrag is left unchanged.
                     Dim parentAnno As ExtCADAnnotation = TryCast(element.Parent, ExtCADAnnotation)
                     If Not (parentAnno Is Nothing) Then
-                        Dim group As List(Of ArrayList) = parentAnno.GetGroupedChildren
-                        If Not (group Is Nothing) Then
-                            If group.Count > 1 Then
+                        Dim groups As List(Of ArrayList) = parentAnno.GetGroupedChildren
+                        If Not (groups Is Nothing) Then
+                            If groups.Count > 1 Then
                                 Dim childGroup As ArrayList
-                                For Each childGroup In group
+                                For Each childGroup In groups
                                     If childGroup.Count > 1 Then
                                         e.CanDrag = False
                                         Exit For
@@ -348,8 +348,7 @@ Partial Public Class RalriLor
     Private Sub treeList1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles mTreeList.DragDrop
         Try
             Dim tl As DevExpress.XtraTreeList.TreeList = TryCast(sender, DevExpress.XtraTreeList.TreeList)
-            Dim p As New System.Drawing.Point(e.X, e.Y)
-            Dim targetPoint As System.Drawing.Point = tl.PointToClient(p)
+            Dim targetPoint As System.Drawing.Point = tl.PointToClient(New System.Drawing.Point(e.X, e.Y))
             ' Moving nodes changes focus, and mInitialized is False so those focus events are
             ' ignored.
             mInitialized = False
@@ -357,9 +356,9 @@ Partial Public Class RalriLor
             Dim dragNode As DevExpress.XtraTreeList.Nodes.TreeListNode = TryCast(e.Data.GetData(GetType(DevExpress.XtraTreeList.Nodes.TreeListNode)), DevExpress.XtraTreeList.Nodes.TreeListNode)
             ' Get the drop node.
             Dim dropNode As DevExpress.XtraTreeList.Nodes.TreeListNode = tl.CalcHitInfo(targetPoint).Node
-            ' Both Ids are read before the move. dropId holds the dragged node's Id and targetId
+            ' Both Ids are read before the move. dragId holds the dragged node's Id and targetId
             ' the drop node's Id, and ItemMoved passes them in that order.
-            Dim dropId As Integer = dragNode.Id
+            Dim dragId As Integer = dragNode.Id
             Dim targetId As Integer = dropNode.Id
 
             ' The dragged node takes the drop node's index among their shared parent's children.
@@ -374,7 +373,7 @@ Partial Public Class RalriLor
             SelectItem(dropNode.Id)
             e.Effect = DragDropEffects.None
 
-            RaiseEvent ItemMoved(Me, dropId, targetId)
+            RaiseEvent ItemMoved(Me, dragId, targetId)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.ApplicationModal, AppStrings.msgError)

@@ -136,10 +136,10 @@ Partial Public Class RalriLor
     ''' ANDs the named flag over every leaf below the node. One unchecked leaf characteristic makes
     ''' the whole result False.
     ''' </summary>
-    Private Function ChildNodesState(ByRef focusedNode As ExtCADObject, ByVal field As String) As Boolean
+    Private Function ChildNodesState(ByRef cadObject As ExtCADObject, ByVal field As String) As Boolean
         Dim returnValue As Boolean = True
 
-        Dim children As ArrayList = focusedNode.Children
+        Dim children As ArrayList = cadObject.Children
         If Not children Is Nothing AndAlso children.Count > 0 Then
             For Each obj As ExtCADObject In children
                 returnValue = returnValue And ChildNodesState(obj, field)
@@ -147,8 +147,8 @@ Partial Public Class RalriLor
         Else
             ' A leaf that is not a characteristic, or a field name other than "Key" or "Selected",
             ' yields True, so it never unchecks the result.
-            If TypeOf focusedNode Is ExtDrariViaCharacteristic Then
-                Dim IXCharacteristic As ExtDrariViaCharacteristic = DirectCast(focusedNode, ExtDrariViaCharacteristic)
+            If TypeOf cadObject Is ExtDrariViaCharacteristic Then
+                Dim IXCharacteristic As ExtDrariViaCharacteristic = DirectCast(cadObject, ExtDrariViaCharacteristic)
 
                 Select Case field
                     Case "Key"
@@ -278,9 +278,9 @@ Partial Public Class RalriLor
     ''' </summary>
     Public Sub UpdateDataControls()
 
-        Dim parentCOMObject As Object = mTreeList.DataSource
+        Dim treeDataSource As Object = mTreeList.DataSource
 
-        If TypeOf parentCOMObject Is ExtCADDocument Then
+        If TypeOf treeDataSource Is ExtCADDocument Then
             ' The counter runs in this local copy, so mStartNumber keeps the starting value for
             ' the next renumbering.
             Dim startNumber As Integer
@@ -288,7 +288,7 @@ Partial Public Class RalriLor
             ' The tree stays hidden while numbers are rewritten and is shown again only after its
             ' data source has been refreshed.
             mTreeList.Visible = False
-            ProcessCADDocumentChildren(parentCOMObject, "#", startNumber)
+            ProcessCADDocumentChildren(treeDataSource, "#", startNumber)
             mTreeList.RefreshDataSource()
             mTreeList.Visible = True
             mPropGrid.Refresh()

@@ -26,35 +26,33 @@ Partial Public Class RalriLor
             If mInitialized Then
                 ' Rows are compared by reference; a row not listed here is ignored.
                 If e.Row.Equals(rowSelected) Then
-                    Dim adoCADobj As ExtCADObject
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
-                    adoCADobj = mTreeList.GetDataRecordByNode(selectedNode)
-                    UpdateCADObject(adoCADobj, "Selected", e.Value)
+                    Dim record As ExtCADObject
+                    record = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
+                    UpdateCADObject(record, "Selected", e.Value)
 
                     UpdateDataControls()
 
                     ' when a characteristic is designated as not selected to be exported
                     ' we remove the information associated with the characteristic
                     ' making possible to again add the characteristic would it be desired
-                    If TypeOf adoCADobj Is ExtDrariViaCharacteristic Then
+                    If TypeOf record Is ExtDrariViaCharacteristic Then
                         ' The Added/Deleted event is raised for the parent annotation, not the
                         ' characteristic. UpdateCADObject must run first, because the parent's
                         ' State it sets decides which event fires.
-                        adoCADobj = adoCADobj.Parent
-                        If adoCADobj.State = ExtCADObjectState.NotSelected Then
-                            RaiseEvent ItemDeleted(Me, adoCADobj)
+                        record = record.Parent
+                        If record.State = ExtCADObjectState.NotSelected Then
+                            RaiseEvent ItemDeleted(Me, record)
                         Else
-                            RaiseEvent ItemAdded(Me, adoCADobj)
+                            RaiseEvent ItemAdded(Me, record)
                         End If
                     End If
                     ' For a characteristic this carries its parent, since the variable was
                     ' reassigned above. For any other record it carries the focused object itself.
-                    RaiseEvent DataChanged(Me, adoCADobj, "Selected")
+                    RaiseEvent DataChanged(Me, record, "Selected")
 
                 ElseIf e.Row.Equals(rowValue) OrElse e.Row.Equals(rowMinusTol) OrElse e.Row.Equals(rowPlusTol) Then
                     Dim ixCharSelected As ExtDrariViaCharacteristic
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
-                    ixCharSelected = TryCast(mTreeList.GetDataRecordByNode(selectedNode), ExtDrariViaCharacteristic)
+                    ixCharSelected = TryCast(mTreeList.GetDataRecordByNode(mTreeList.FocusedNode), ExtDrariViaCharacteristic)
 
                     ' TryCast yields Nothing for anything that is not a characteristic, so value
                     ' and tolerance edits on annotations raise no event.
@@ -69,9 +67,8 @@ Partial Public Class RalriLor
                     End If
 
                 ElseIf e.Row.Equals(rowKey) Then
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
                     Dim cadAnnotation As ExtCADObject
-                    cadAnnotation = mTreeList.GetDataRecordByNode(selectedNode)
+                    cadAnnotation = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
                     ' Key, Reference and Quantity edits act only when a characteristic is focused.
                     ' They are applied to, and reported for, its parent annotation.
                     If TypeOf cadAnnotation Is ExtDrariViaCharacteristic Then
@@ -81,9 +78,8 @@ Partial Public Class RalriLor
                     End If
 
                 ElseIf e.Row.Equals(rowReference) Then
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
                     Dim cadAnnotation As ExtCADObject
-                    cadAnnotation = mTreeList.GetDataRecordByNode(selectedNode)
+                    cadAnnotation = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
                     If TypeOf cadAnnotation Is ExtDrariViaCharacteristic Then
                         cadAnnotation = cadAnnotation.Parent
                         ProcessCADAnnotation(cadAnnotation, "Reference", e.Value)
@@ -91,9 +87,8 @@ Partial Public Class RalriLor
                     End If
 
                 ElseIf e.Row.Equals(rowQty) Then
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
                     Dim cadAnnotation As ExtCADObject
-                    cadAnnotation = mTreeList.GetDataRecordByNode(selectedNode)
+                    cadAnnotation = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
                     If TypeOf cadAnnotation Is ExtDrariViaCharacteristic Then
                         cadAnnotation = cadAnnotation.Parent
                         ' Quantity is only reported here; no Process call is made for it.
@@ -134,17 +129,16 @@ Partial Public Class RalriLor
                 ' AQL is handled while the value is still changing, not after commit like the
                 ' other rows, so each edit is applied and announced right away.
                 If e.Row.Equals(rowAQL) Then
-                    Dim adoCADobj As ExtCADObject
-                    Dim selectedNode As TreeListNode = mTreeList.FocusedNode
-                    adoCADobj = mTreeList.GetDataRecordByNode(selectedNode)
-                    If TypeOf adoCADobj Is ExtCADAnnotation Then
-                        ProcessCADAnnotation(adoCADobj, "AQL", e.Value)
-                    ElseIf TypeOf adoCADobj Is ExtDrariViaCharacteristic Then
-                        ProcessIXCharacteristic(adoCADobj, "AQL", e.Value)
+                    Dim record As ExtCADObject
+                    record = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
+                    If TypeOf record Is ExtCADAnnotation Then
+                        ProcessCADAnnotation(record, "AQL", e.Value)
+                    ElseIf TypeOf record Is ExtDrariViaCharacteristic Then
+                        ProcessIXCharacteristic(record, "AQL", e.Value)
                     End If
                     ' Raised even when the focused record is neither an annotation nor a
                     ' characteristic and nothing was processed.
-                    RaiseEvent DataChanged(Me, adoCADobj, e.Row.Properties.FieldName)
+                    RaiseEvent DataChanged(Me, record, e.Row.Properties.FieldName)
                     ' Repaints the grid while the edit is still in progress.
                     mPropGrid.Refresh()
                 End If
@@ -246,13 +240,13 @@ Partial Public Class RalriLor
                 ' Starts at -1 so records that are not annotations, and annotation types not
                 ' listed below, show no select image.
                 e.NodeImageIndex = -1
-                Dim adocadobj As Object = mTreeList.GetDataRecordByNode(e.Node)
-                If adocadobj IsNot Nothing Then
-                    If TypeOf adocadobj Is ExtCADAnnotation Then
-                        Dim adocadAnnot As ExtCADAnnotation = adocadobj
+                Dim record As Object = mTreeList.GetDataRecordByNode(e.Node)
+                If record IsNot Nothing Then
+                    If TypeOf record Is ExtCADAnnotation Then
+                        Dim annotation As ExtCADAnnotation = record
                         ' These indices point into TreeNodeImageList, set as SelectImageList in
                         ' SetTreeList, so the images there must stay in this order.
-                        Select Case adocadAnnot.Type
+                        Select Case annotation.Type
                             Case ExtAttributeType_e.Dimension
                                 e.NodeImageIndex = 0
                             Case ExtAttributeType_e.GTOL, ExtAttributeType_e.GTOL_MACAD
@@ -282,7 +276,7 @@ Partial Public Class RalriLor
         Try
             If e.Node IsNot Nothing Then
 
-                Dim adoCADobj As Object = mTreeList.GetDataRecordByNode(e.Node)
+                Dim record As Object = mTreeList.GetDataRecordByNode(e.Node)
                 Dim treeList As ExtTreeList = TryCast(sender, ExtTreeList)
                 If treeList.FocusedNode IsNot Nothing Then
                     ' Nodes are compared by Id. The focused node's cell is painted dark blue with
@@ -311,25 +305,25 @@ Partial Public Class RalriLor
 
         ' Unlike the other tree handlers, this one has no error handling, so any exception here
         ' propagates.
-        Dim adoCADobj As Object = mTreeList.GetDataRecordByNode(e.Node)
-        If Not adoCADobj Is Nothing Then
-            Dim adoCADobjType As Type
+        Dim record As Object = mTreeList.GetDataRecordByNode(e.Node)
+        If Not record Is Nothing Then
+            Dim recordType As Type
             ' The GDT fonts apply only to the ValueString column. The state colours below apply to
             ' every column.
             If e.Column.Name = "ValueString" Then
-                adoCADobjType = adoCADobj.GetType()
-                If TypeOf adoCADobj Is ExtGTOL Then
+                recordType = record.GetType()
+                If TypeOf record Is ExtGTOL Then
                     e.Appearance.Font = mGdtFramesFont
-                ElseIf TypeOf adoCADobj Is ExtDrariViaCharacteristic Then
+                ElseIf TypeOf record Is ExtDrariViaCharacteristic Then
                     e.Appearance.Font = mGdtNoFramesFont
-                ElseIf TypeOf adoCADobj Is ExtCADAnnotation Then
+                ElseIf TypeOf record Is ExtCADAnnotation Then
                     e.Appearance.Font = mGdtNoFramesFont
                 End If
             End If
 
             ' States not listed keep the default appearance. NotSelected changes only the text
             ' colour; the others change the background.
-            Dim stateO As Object = adoCADobj.State
+            Dim stateO As Object = record.State
             If stateO = ExtCADObjectState.Missing Then
                 e.Appearance.BackColor = Color.Pink
             ElseIf stateO = ExtCADObjectState.NotSelected Then
@@ -373,11 +367,11 @@ Partial Public Class RalriLor
                             ' ignore every event. Changing the focused node and preparing the menu
                             ' can therefore not be taken for user edits.
                             mInitialized = False
-                            Dim adoCADobj As Object = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
-                            If TypeOf adoCADobj Is ExtCADObject Then
+                            Dim record As Object = mTreeList.GetDataRecordByNode(mTreeList.FocusedNode)
+                            If TypeOf record Is ExtCADObject Then
                                 ' Item states are set before the menu is shown, so they match the
                                 ' clicked object.
-                                SetContextMenuItemsStatus(TreeListMenuStrip, adoCADobj)
+                                SetContextMenuItemsStatus(TreeListMenuStrip, record)
                                 TreeListMenuStrip.Show(mTreeList, New Point(e.X, e.Y))
                             End If
                         End If

@@ -212,7 +212,6 @@ Partial Public Class RalriLor
     End Sub
 
     Public Sub ClearData()
-        'ER 4373
         mTreeList.DataSource = Nothing
         mTreeList.Nodes.Clear()
         mTreeList.Columns.Clear()
@@ -275,7 +274,6 @@ Partial Public Class RalriLor
         SelectItem = Nothing
         Try
             Dim existingFocusedNode As TreeListNode
-            Dim targetNode As TreeListNode
             Dim targetAnnotation As ExtCADAnnotation
             mInitialized = False
             mPropGrid.Visible = False
@@ -287,8 +285,7 @@ Partial Public Class RalriLor
                 ' An ID of -1 clears the focus. An ID that is not found leaves FocusedNode as
                 ' whatever FindNodeByID returns.
                 If nodeID <> -1 Then
-                    targetNode = mTreeList.FindNodeByID(nodeID)
-                    mTreeList.FocusedNode = targetNode
+                    mTreeList.FocusedNode = mTreeList.FindNodeByID(nodeID)
                 Else
                     mTreeList.FocusedNode = Nothing
                 End If
@@ -329,17 +326,14 @@ Partial Public Class RalriLor
 
         ' An unknown drag or target ID leaves the tree unchanged.
         If dragNode IsNot Nothing AndAlso targetNode IsNot Nothing Then
-            Dim targetNodeIndex As Integer = mTreeList.GetNodeIndex(targetNode)
             ' The dragged node takes the target's index. For example, moving node 5 onto a target
             ' at index 2 puts it at index 2.
-            mTreeList.SetNodeIndex(dragNode, targetNodeIndex)
-            'ER 4307
+            mTreeList.SetNodeIndex(dragNode, mTreeList.GetNodeIndex(targetNode))
             UpdateSourceToCurrentTreeListOrder(mTreeList.Nodes)
             UpdateDataControls()
             mTreeList.ExpandAll()
             ' The target node, not the dragged one, is selected afterward.
             SelectItem(targetNode.Id)
-            'End ER 4307
         End If
         mInitialized = True
     End Sub
