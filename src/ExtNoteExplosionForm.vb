@@ -255,9 +255,9 @@ Friend Class ExtNoteExplosionForm
             ' become OK. Cancel is returned unchanged, and every caller treats anything other than
             ' OK as "stay put".
             answer = MsgBox(AppStrings.msgDoYouWantToSave, _
-                               MsgBoxStyle.OkCancel Or _
-                               MsgBoxStyle.AbortRetryIgnore Or _
-                               MsgBoxStyle.Question, "DrariVia")
+                            MsgBoxStyle.OkCancel Or _
+                            MsgBoxStyle.AbortRetryIgnore Or _
+                            MsgBoxStyle.Question, "DrariVia")
             If answer = Windows.Forms.DialogResult.Yes Then
                 answer = Windows.Forms.DialogResult.OK
                 'save:
@@ -416,8 +416,8 @@ Friend Class ExtNoteExplosionForm
                 mIgnoreEvents = True
                 ReDim cr(0)
                 cr(0) = New ExplodedNote(AppStrings.msgNewNote)
-                ' Rows.Insert at index rowIndex puts the new note before the selected row. The new note
-                ' takes index rowIndex, and the old row shifts to rowIndex + 1.
+                ' Rows.Insert at rowIndex puts the new note before the selected row. The new note
+                ' takes rowIndex, and the old row shifts to rowIndex + 1.
                 DataGridView1.Rows.Insert(rowIndex, cr)
                 mIgnoreEvents = False
                 DataGridView1.CurrentCell = DataGridView1.Rows(rowIndex).Cells(0)

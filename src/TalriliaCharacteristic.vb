@@ -245,7 +245,7 @@ Partial Public Class ExtDrariViaCharacteristic
     End Property
 
     ''' <summary>
-    ''' SubGroupIndex is backed by mSubGroupIndex. Preserve copies it separately from SubGroup.
+    ''' Preserve copies SubGroupIndex separately from SubGroup.
     ''' </summary>
     Private mSubGroupIndex As Integer = 0
     Public Property SubGroupIndex() As Integer
